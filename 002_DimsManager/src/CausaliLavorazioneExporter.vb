@@ -1,0 +1,4 @@
+Imports System.Windows.Forms
+Imports OfficeOpenXml
+Imports OfficeOpenXml.Style
+Imports DimsManager.BusinessLogic

@@ -1,0 +1,135 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class frmI_FLR
+    Inherits System.Windows.Forms.Form
+
+    'Form overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.  
+    'Do not modify it using the code editor.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.labTitle = New System.Windows.Forms.Label()
+        Me.Button1 = New System.Windows.Forms.Button()
+        Me.comboFN = New System.Windows.Forms.ComboBox()
+        Me.labFN = New System.Windows.Forms.Label()
+        Me.Button3 = New System.Windows.Forms.Button()
+        Me.Button2 = New System.Windows.Forms.Button()
+        Me.OpenFileDialog1 = New System.Windows.Forms.OpenFileDialog()
+        Me.chkKeep = New System.Windows.Forms.CheckBox()
+        Me.SuspendLayout()
+        '
+        'labTitle
+        '
+        Me.labTitle.BackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(192, Byte), Integer), CType(CType(128, Byte), Integer))
+        Me.labTitle.Location = New System.Drawing.Point(26, 17)
+        Me.labTitle.Name = "labTitle"
+        Me.labTitle.Size = New System.Drawing.Size(617, 27)
+        Me.labTitle.TabIndex = 53
+        Me.labTitle.Text = "Import FLR File"
+        Me.labTitle.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
+        '
+        'Button1
+        '
+        Me.Button1.Location = New System.Drawing.Point(600, 71)
+        Me.Button1.Name = "Button1"
+        Me.Button1.Size = New System.Drawing.Size(43, 21)
+        Me.Button1.TabIndex = 52
+        Me.Button1.Text = "..."
+        Me.Button1.UseVisualStyleBackColor = True
+        '
+        'comboFN
+        '
+        Me.comboFN.FormattingEnabled = True
+        Me.comboFN.Location = New System.Drawing.Point(139, 71)
+        Me.comboFN.Name = "comboFN"
+        Me.comboFN.Size = New System.Drawing.Size(455, 21)
+        Me.comboFN.TabIndex = 51
+        '
+        'labFN
+        '
+        Me.labFN.AutoSize = True
+        Me.labFN.Location = New System.Drawing.Point(26, 71)
+        Me.labFN.Name = "labFN"
+        Me.labFN.Size = New System.Drawing.Size(46, 13)
+        Me.labFN.TabIndex = 50
+        Me.labFN.Text = "FLR File"
+        '
+        'Button3
+        '
+        Me.Button3.Location = New System.Drawing.Point(176, 148)
+        Me.Button3.Name = "Button3"
+        Me.Button3.Size = New System.Drawing.Size(122, 33)
+        Me.Button3.TabIndex = 59
+        Me.Button3.Text = "Cancel"
+        Me.Button3.UseVisualStyleBackColor = True
+        '
+        'Button2
+        '
+        Me.Button2.Location = New System.Drawing.Point(370, 148)
+        Me.Button2.Name = "Button2"
+        Me.Button2.Size = New System.Drawing.Size(122, 33)
+        Me.Button2.TabIndex = 58
+        Me.Button2.Text = "OK"
+        Me.Button2.UseVisualStyleBackColor = True
+        '
+        'OpenFileDialog1
+        '
+        Me.OpenFileDialog1.FileName = "OpenFileDialog1"
+        '
+        'chkKeep
+        '
+        Me.chkKeep.AutoSize = True
+        Me.chkKeep.Location = New System.Drawing.Point(29, 112)
+        Me.chkKeep.Name = "chkKeep"
+        Me.chkKeep.Size = New System.Drawing.Size(142, 17)
+        Me.chkKeep.TabIndex = 60
+        Me.chkKeep.Text = "Keep loaded inspections"
+        Me.chkKeep.UseVisualStyleBackColor = True
+        '
+        'frmI_FLR
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.ClientSize = New System.Drawing.Size(664, 193)
+        Me.Controls.Add(Me.chkKeep)
+        Me.Controls.Add(Me.Button3)
+        Me.Controls.Add(Me.Button2)
+        Me.Controls.Add(Me.labTitle)
+        Me.Controls.Add(Me.Button1)
+        Me.Controls.Add(Me.comboFN)
+        Me.Controls.Add(Me.labFN)
+        Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedDialog
+        Me.MaximizeBox = False
+        Me.MinimizeBox = False
+        Me.Name = "frmI_FLR"
+        Me.ShowInTaskbar = False
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterParent
+        Me.Text = "FLR File Import"
+        Me.ResumeLayout(False)
+        Me.PerformLayout()
+
+    End Sub
+
+    Friend WithEvents labTitle As Label
+    Friend WithEvents Button1 As Button
+    Friend WithEvents comboFN As ComboBox
+    Friend WithEvents labFN As Label
+    Friend WithEvents Button3 As Button
+    Friend WithEvents Button2 As Button
+    Friend WithEvents OpenFileDialog1 As OpenFileDialog
+    Friend WithEvents chkKeep As CheckBox
+End Class

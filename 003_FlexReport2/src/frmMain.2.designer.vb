@@ -1,0 +1,59 @@
+Partial Class frmMain
+    Inherits System.Windows.Forms.Form
+
+
+    Friend WithEvents MenuStrip1 As MenuStrip
+    Friend WithEvents FileToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents EditToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents PreferencesToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents StatusStrip1 As StatusStrip
+    Friend WithEvents ToolStripImport As ToolStrip
+    Friend WithEvents ToolStripMenuItem1 As ToolStripSeparator
+    Friend WithEvents ExitToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents stLab1 As ToolStripStatusLabel
+    Friend WithEvents labImport As ToolStripLabel
+    Friend WithEvents lstModulesImport As ToolStripComboBox
+    Friend WithEvents ToolStripSeparator2 As ToolStripSeparator
+    Friend WithEvents ButImportRun As ToolStripButton
+    Friend WithEvents ToolStripSeparator4 As ToolStripSeparator
+    Friend WithEvents butSettings As ToolStripButton
+    Friend WithEvents DataGridView1 As DataGridView
+    Friend WithEvents SplitContainer1 As SplitContainer
+    Friend WithEvents TableLayoutPanel2 As TableLayoutPanel
+    Friend WithEvents TableLayoutPanel3 As TableLayoutPanel
+    Friend WithEvents labExport As ToolStripLabel
+    Friend WithEvents lstModulesExport As ToolStripComboBox
+    Friend WithEvents butExportRun As ToolStripButton
+    Friend WithEvents InfoToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents InformazioniSuToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents SaveInspectionsToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents LoadInspectionsToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator1 As ToolStripSeparator
+    Friend WithEvents TreeView1 As TreeView
+    Friend WithEvents stLab2 As ToolStripStatusLabel
+    Friend WithEvents stLab3 As ToolStripStatusLabel
+    Friend WithEvents HelpToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ContextMenuStrip1 As ContextMenuStrip
+    Friend WithEvents ctxShowGraph As ToolStripMenuItem
+    Friend WithEvents ctxShowTUS As ToolStripMenuItem
+    Friend WithEvents ctxShowCRI As ToolStripMenuItem
+    Friend WithEvents ctxShowNumber As ToolStripMenuItem
+    Friend WithEvents ctxShowName As ToolStripMenuItem
+    Friend WithEvents ctxShowAxis As ToolStripMenuItem
+    Friend WithEvents ctxShowNominal As ToolStripMenuItem
+    Friend WithEvents ctxShowUT As ToolStripMenuItem
+    Friend WithEvents ctxShowLT As ToolStripMenuItem
+    Friend WithEvents ctxShowMeasured As ToolStripMenuItem
+    Friend WithEvents ctxShowDeviation As ToolStripMenuItem
+    Friend WithEvents ctxShowOOT As ToolStripMenuItem
+    Friend WithEvents ctxShowID As ToolStripMenuItem
+    Friend WithEvents ctxShowReference As ToolStripMenuItem
+    Friend WithEvents ctxShowText1 As ToolStripMenuItem
+    Friend WithEvents FilterToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents OnToleranceUsageToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents OnCriticityToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents TracefieldsToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents DimensionsToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem2 As ToolStripSeparator
+    Friend WithEvents ToolStrip1 As ToolStrip
+End Class
