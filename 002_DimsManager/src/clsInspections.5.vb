@@ -439,7 +439,7 @@ Partial Public Class clsInspections
     ''' is reused by clearing rows only, so its first two tables must already have matching columns.
     ''' Returns False for an invalid index.
     ''' </summary>
-    Public Function ToDataSet(ByVal InspIndex As Integer, ByVal DS As DataSet, ByVal ViewDec As Integer, ByVal AnglesVisualization As Integer) As Boolean
+    Public Function ToDataSet(Optional ByVal InspIndex As Integer = 0, Optional ByVal DS As DataSet = Nothing, Optional ByVal ViewDec As Integer = 3, Optional ByVal AnglesVisualization As Integer = 0) As Boolean
 
         Dim Insp As clsInspection
         Dim DT, DTDIms As DataTable

@@ -50,9 +50,8 @@ Partial Public Class frmMain
         If k = DialogResult.OK Then
             ' Load Rules file
             Dim tRules As New clsExcel02Rules
-            ' Any nonzero code means the rules file could not be loaded, and nothing is exported.
-            Dim ErrCode As Integer = myDims.LoadExcel02Rules(AppSettings.GetSetting("Excel02LastRules"), tRules)
-            If ErrCode <> 0 Then
+            ' When the rules file could not be loaded, nothing is exported.
+            If Not myDims.LoadExcel02Rules(AppSettings.GetSetting("Excel02LastRules"), tRules) Then
                 MessageBox.Show(Replace(myLang.GetV("G38"), "%", AppSettings.GetSetting("Excel02LastRules")), "FlexReport2 Rules file", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                 Exit Sub
             End If

@@ -656,45 +656,7 @@ Public Class usrE_Excel02
         Return True
     End Function
     Public Function LoadExcel02Rules(ByVal RulesName As String) As Boolean
-        Dim file_name As String = My.Application.Info.DirectoryPath & "\" & RulesName & ".Excel02.xml"
-
-        If My.Computer.FileSystem.FileExists(file_name) = False Then Return False
-
-        Excel02Rules = Nothing
-
-        Dim mySerializer As New XmlSerializer(GetType(clsExcel02Rules))
-        ' To read the file, create a StreamReader.
-        Dim myFileStream As TextReader = New StreamReader(file_name)
-        ' Call the Deserialize method and cast to the object type.
-        Excel02Rules = CType(mySerializer.Deserialize(myFileStream), clsExcel02Rules)
-
-        ' Each branch resets the fields a file of that version lacks. The checks are cumulative: a
-        ' version 0 file passes the checks below 1, 2 and 3. Only versions below -1 get the create
-        ' flags and style forced.
-        If Excel02Rules.Version < -1 Then
-            Excel02Rules.CreateSingle = True
-            Excel02Rules.CreateCumulative = True
-            Excel02Rules.CumulativeStyle = 0
-        End If
-
-        If Excel02Rules.Version < 1 Then
-            Excel02Rules.CumulativeValuesType = 0
-            Excel02Rules.CumulativeColor = 0
-        End If
-
-        If Excel02Rules.Version < 2 Then
-            Excel02Rules.RoundNumbers = False
-        End If
-
-        If Excel02Rules.Version < 3 Then
-            Excel02Rules.NameOnSameLine_Single = False
-            Excel02Rules.IgnoreComments_Single = False
-            Excel02Rules.Overwrite_Single = False
-        End If
-
-        ' The stream is closed only after the version fixes, once deserialization has returned.
-        myFileStream.Close()
-        Return True
+        Return myDims.LoadExcel02Rules(RulesName, Excel02Rules)
     End Function
     Private Sub buDelete_Click(sender As Object, e As EventArgs) Handles buDelete.Click
         Dim File_name As String
