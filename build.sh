@@ -4,8 +4,14 @@
 set -u
 cd "$(dirname "$0")"
 export MONO_IOMAP=all
-PROJECTS="002_DimsManager/src/DimsManager.vbproj"
-TESTS="tests/DimsManager.Tests"
+# One project or test folder a line.
+PROJECTS="
+SettingsManager/src/SettingsManager.vbproj
+002_DimsManager/src/DimsManager.vbproj
+"
+TESTS="
+tests/DimsManager.Tests
+"
 for p in $PROJECTS $TESTS; do
   dotnet build -nologo -v q -c Debug "$p" || { echo "build failed: $p"; echo "0 passed, 1 failed"; exit 1; }
 done
