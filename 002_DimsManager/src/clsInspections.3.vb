@@ -170,7 +170,7 @@ Partial Public Class clsInspections
                             wr.WriteLine("K2115/" & i & " " & Double2String(Dim1.UT - Dim1.Bonus, DecimalsOverride, False))
                         End If
                         If Dim1.Bonus > 0 Then
-                            wr.WriteLine("K2117/" & i & " " & Double2String(Dim1.Bonus, 3, False), DecimalsOverride)
+                            wr.WriteLine("K2117/" & i & " " & Double2String(Dim1.Bonus, DecimalsOverride, False))
                         End If
                     End If
                     ' K2120/K2121 are only written when both limits are used. A unilateral

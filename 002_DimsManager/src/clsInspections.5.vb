@@ -37,7 +37,7 @@ Partial Public Class clsInspections
                 Return False
             End If
             DstFile = DSave.FileName
-            My.Settings.Excel02LastDst = DstFile
+            My.Settings.Text01LastDst = DstFile
         End If
 
         If Not My.Computer.FileSystem.FileExists(My.Application.Info.DirectoryPath & "\" & RulesFile & ".Text01.xml") Then
