@@ -4,13 +4,20 @@
 set -u
 cd "$(dirname "$0")"
 export MONO_IOMAP=all
+mkdir -p stubs/user32/bin && gcc -shared -fPIC -o stubs/user32/bin/libuser32.so stubs/user32/user32.c || { echo "build failed: stubs/user32"; echo "0 passed, 1 failed"; exit 1; }
 # One project or test folder a line.
 PROJECTS="
 SettingsManager/src/SettingsManager.vbproj
 002_DimsManager/src/DimsManager.vbproj
+001_DFQCONV/src/DFQCONV.vbproj
+stubs/PCDLRN/PCDLRN.Stub.vbproj
+003_FlexReport2/src/FlexReport2.vbproj
 "
 TESTS="
 tests/DimsManager.Tests
+tests/DFQCONV.Tests
+tests/PCDLRN.Tests
+tests/FlexReport2.Tests
 "
 for p in $PROJECTS $TESTS; do
   dotnet build -nologo -v q -c Debug "$p" || { echo "build failed: $p"; echo "0 passed, 1 failed"; exit 1; }

@@ -68,7 +68,7 @@ Partial Public Class frmMain
         ' Loading runs before StrLang and RefreshView so the first view already shows the restored
         ' inspections.
         If AppSettings.GetSetting("LoadLastDimensions") Then
-            LoadInspections(My.Application.Info.DirectoryPath & "\Inspections.Xml")
+            LoadInspections(My.Application.Info.DirectoryPath & "\Inspections.xml")
         End If
 
         StrLang()

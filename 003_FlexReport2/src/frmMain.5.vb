@@ -9,7 +9,6 @@ Partial Public Class frmMain
 
     'Richiesto da Progettazione Windows Form
 
-    Public Declare Auto Function FindWindow Lib "USER32.DLL" (ByVal lpClassName As String, ByVal lpWindowName As String) As IntPtr
 
     Private Sub ExportExcel01()
         Dim tFrm As New frmExcel01

@@ -45,7 +45,7 @@ Module modMain
         '------------------------------------------
         Dim CheckLic As Boolean = True
         If args.Count > 0 Then
-            For Each val In args
+            For Each val As String In args
                 If val.StartsWith("/NOLICENSE") Then
                     CheckLic = False
                 End If
@@ -85,7 +85,7 @@ Module modMain
             mfrmMain.ShowDialog()
         Else
             'interpreta i parametri
-            For Each val In args
+            For Each val As String In args
 
                 'Macro mode
                 '----------------------------------
@@ -918,7 +918,7 @@ Module modMain
     Public Sub VerifySettings()
         Dim mySettings As New clsSettingsManager
         ResetSettings(mySettings)
-        For Each val In mySettings.Settings.Settings
+        For Each val As clsSetting In mySettings.Settings.Settings
             If Not AppSettings.SettingExists(val.Name) Then
                 AppSettings.AddSetting(val.Name, val.Value)
             End If

@@ -1,0 +1,18 @@
+Imports System.Windows.Forms
+
+''' <summary>
+''' Asks for the password that guards the settings window; frmMain reads TextBox1 after OK.
+''' </summary>
+Public Class dlgPWD
+
+    Private Sub OK_Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OK_Button.Click
+        Me.DialogResult = System.Windows.Forms.DialogResult.OK
+        Me.Close()
+    End Sub
+
+    Private Sub Cancel_Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Cancel_Button.Click
+        Me.DialogResult = System.Windows.Forms.DialogResult.Cancel
+        Me.Close()
+    End Sub
+
+End Class

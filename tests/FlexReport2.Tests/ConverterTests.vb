@@ -1,0 +1,130 @@
+Imports System.Xml.Serialization
+
+Public Class ConverterTests
+    <Fact>
+    Public Sub DfqModuleWritesTheExchangeFileToDfq()
+        Dim outDir As String = Prepare(Exchange)
+        RunMain({"/DFQ", "/PATH=" & outDir, "/FILE=shaft.dfq"})
+        Assert.Empty(Messages)
+        Dim dfq As String = Directory.GetFiles(outDir, "shaft*.dfq").Single
+        Dim text As String = File.ReadAllText(dfq)
+        Assert.Contains("SHAFT-01", text)
+        Assert.Contains("10.012", text)
+    End Sub
+
+    <Fact>
+    Public Sub FlrModuleWritesTheExchangeFileToFlr()
+        Dim outDir As String = Prepare(Exchange)
+        RunMain({"/FLR", "/PATH=" & outDir, "/FILE=shaft.flr"})
+        Assert.Empty(Messages)
+        Dim text As String = File.ReadAllText(Path.Combine(outDir, "shaft.flr"))
+        Assert.Contains("DIAM1", text)
+        Assert.Contains("0.137", text)
+    End Sub
+End Class
+
+Public Class ConverterRulesTests
+    <Fact>
+    Public Sub Txt01ModuleWritesTheTextOfItsRules()
+        Dim outDir As String = Prepare(Exchange)
+        Dim rules As New DataSet
+        Dim masks As DataTable = rules.Tables.Add("Masks")
+        masks.Columns.Add("Mask")
+        For Each m As String In {"PART $K1001$", "", "$NAME$=$MEA$", "", "OOT $OOT$ OF $NUM$"}
+            masks.Rows.Add(m)
+        Next
+        Dim opts As DataTable = rules.Tables.Add("Options")
+        opts.Columns.Add("Name") : opts.Columns.Add("Value")
+        For Each o As String() In {({"Decimals", "3"}), ({"PatternMode", "1"}), ({"ZeroTols", "0"})}
+            opts.Rows.Add(o)
+        Next
+        rules.WriteXml(Path.Combine(AppDir, "T1.Text01.xml"))
+        Dim dst As String = Path.Combine(outDir, "report.txt")
+        RunMain({"/TXT01", "/RUL=T1", "/DST=" & dst})
+        Assert.Empty(Messages)
+        Dim lines As String() = File.ReadAllLines(dst)
+        Assert.Equal("PART SHAFT-01", lines(0))
+        Assert.Contains("DIAM1=10.012", lines)
+        Assert.Equal("OOT 1 OF 2", lines.Last(Function(l) l <> ""))
+    End Sub
+
+    <Fact>
+    Public Sub Xls02ModuleWritesTheWorkbookOfItsRules()
+        Dim outDir As String = Prepare(Exchange)
+        Dim rules As New clsExcel02Rules
+        rules.Init()
+        rules.CreateSingle = True
+        rules.CreateCumulative = False
+        Using w As New StreamWriter(Path.Combine(AppDir, "X1.Excel02.xml"))
+            Call New System.Xml.Serialization.XmlSerializer(GetType(clsExcel02Rules)).Serialize(w, rules)
+        End Using
+        Dim dst As String = Path.Combine(outDir, "report.xlsx")
+        RunMain({"/XLS02", "/RUL=X1", "/DST=" & dst})
+        Assert.Empty(Messages)
+        Using p As New OfficeOpenXml.ExcelPackage(New FileInfo(dst))
+            Dim values = p.Workbook.Worksheets.SelectMany(Function(ws) ws.Cells.Select(Function(c) CStr(c.Text)))
+            Assert.Contains("DIAM1", values)
+            Assert.Contains("10.012", values)
+        End Using
+    End Sub
+End Class
+
+Public Class MainWindowTests
+    <Fact>
+    Public Sub MacroImportsMergesAndExportsThenShowsTheMainWindow()
+        Dim outDir As String = Prepare(Exchange, "FLRKeyTF", "K1001")
+        ' two FLR files of the same part, written by the library from two exchange files
+        For Each pair As String() In {({"a.flr", "10.012"}), ({"b.flr", "10.021"})}
+            Dim src As String = Path.Combine(outDir, pair(0) & ".txt")
+            File.WriteAllText(src, Exchange.Replace("10.012", pair(1)))
+            Dim d As New clsInspections
+            d.LoadInspectionFromTXT(src, "1", 3, "", 0)
+            d.ExportFLR(0, outDir, pair(0))
+        Next
+        Dim macro As String = Path.Combine(outDir, "m.mac")
+        File.WriteAllLines(macro, {"$ merge two readings", "IMPORTFLR %1/a.flr", "IMPORTFLR %1/b.flr", "MERGE", "EXPORTFLR %1/merged.flr"})
+        Dim inspections As Integer = -1, rows As Integer = -1
+        RunMain({"/MACRO=" & macro, "/P1=" & outDir},
+                Sub(f)
+                    inspections = modMain.myDims.Inspections.Count
+                    rows = f.DataGridView2.Rows.Cast(Of DataGridViewRow).Count(Function(r) Not r.IsNewRow)
+                End Sub)
+        Assert.Empty(Messages)
+        Assert.Equal(1, inspections)
+        Assert.Equal(4, rows)
+        Dim text As String = File.ReadAllText(Path.Combine(outDir, "merged.flr"))
+        Assert.Contains("10.012", text)
+        Assert.Contains("10.021", text)
+    End Sub
+
+    <Fact>
+    Public Sub NoArgumentsOpensTheMainWindowWithTheLastInspection()
+        Prepare(Exchange, "LoadLastDimensions", "True")
+        WriteInspectionsXml(Exchange)
+        Dim names As New List(Of String)
+        RunMain({}, Sub(f)
+                        For Each r As DataGridViewRow In f.DataGridView2.Rows
+                            For Each c As DataGridViewCell In r.Cells
+                                names.Add(CStr(c.FormattedValue))
+                            Next
+                        Next
+                    End Sub)
+        Assert.Empty(Messages)
+        Assert.Contains("DIAM1", names)
+        Assert.Contains("POS1", names)
+    End Sub
+
+    <Fact>
+    Public Sub MissingLanguageFileEndsTheStartWithItsMessage()
+        Dim outDir As String = Prepare(Exchange)
+        Dim lang As String = Path.Combine(AppDir, "Lang.csv")
+        File.Move(lang, lang & ".away")
+        Try
+            RunMain({"/DFQ", "/PATH=" & outDir, "/FILE=shaft.dfq"})
+        Finally
+            File.Move(lang & ".away", lang)
+        End Try
+        Assert.Equal({"Language file missing. Please reinstall!"}, Messages.ToArray)
+        Assert.Empty(Directory.GetFiles(outDir))
+    End Sub
+End Class

@@ -1,0 +1,70 @@
+Imports System.Reflection
+Imports XRMonitor
+
+Public Class FrmMainTests
+
+    ''' <summary>
+    ''' One inspection with two dimensions, as the measuring program hands them to ExportFLR.
+    ''' </summary>
+    Private Shared Function Inspection(meas1 As Double, meas2 As Double) As clsInspection
+        Dim insp As New clsInspection
+        Dim d1 As New clsDimension With {.Name = "DIA1", .Axis = "D", .Nom = 10.0, .UT = 0.1, .LT = -0.1, .Meas = meas1}
+        Dim d2 As New clsDimension With {.Name = "LEN2", .Axis = "X", .Nom = 50.0, .UT = 0.2, .LT = -0.3, .Meas = meas2}
+        insp.Dimensions.Add(d1)
+        insp.Dimensions.Add(d2)
+        Return insp
+    End Function
+
+    Private Shared Function PrivateInt(frm As frmMain, name As String) As Integer
+        Return CInt(GetType(frmMain).GetField(name, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(frm))
+    End Function
+
+    <Fact>
+    Public Sub LoadOfAnExportedFLR_FillsListsLimitsAndShareInTolerance()
+        Dim folder As String = Path.Combine(Path.GetTempPath(), "xrtest_" & Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(folder)
+        Directory.SetCurrentDirectory(folder)
+
+        ' Four inspections: the third DIA1 (10.150) is above its limit 10.100.
+        Dim src As New clsInspections
+        src.Inspections.Add(Inspection(10.05, 50.1))
+        src.Inspections.Add(Inspection(10.02, 49.8))
+        src.Inspections.Add(Inspection(10.15, 50.0))
+        src.Inspections.Add(Inspection(9.98, 50.05))
+        Assert.True(src.ExportFLR(-1, folder, "trend.flr"))
+
+        XRMonitor.My.MySettings.Default.currentFLR = Path.Combine(folder, "trend.flr")
+        XRMonitor.My.MySettings.Default.currentFeature = "DIA1"
+        XRMonitor.My.MySettings.Default.currentFeature2 = "LEN2"
+        XRMonitor.My.MySettings.Default.MaxViewedItems = 20
+        XRMonitor.My.MySettings.Default.Sample = 1
+
+        Using frm As New frmMain
+            frm.Show()
+            Application.DoEvents()
+
+            Assert.Equal(New String() {"DIA1", "LEN2"}, frm.lstDims.Items.Cast(Of Object).Select(Function(o) o.ToString).ToArray)
+            Assert.Equal(2, frm.lstDims2.Items.Count)
+            Assert.Equal("LEN2", frm.lstDims2.SelectedItem.ToString)
+
+            ' The limits table of the first dimension, and the second one's limits.
+            Dim rows = frm.DataSet1.Tables(0).Rows.Cast(Of DataRow).ToDictionary(Function(r) r(0).ToString, Function(r) r(1).ToString)
+            Assert.Equal(Format(10.1, "0.000"), rows("Limite Sup."))
+            Assert.Equal(Format(9.9, "0.000"), rows("Limite Inf."))
+            Assert.Equal(50.2, frm.USL2, 6)
+            Assert.Equal(49.7, frm.LSL2, 6)
+            Assert.Equal(New Double() {10.05, 10.02, 10.15, 9.98}, frm.graphX.ToArray)
+
+            ' The ring shows the share of the painted trend within its limits: 3 of 4 for DIA1,
+            ' 4 of 4 for LEN2.
+            Using bmp As New Bitmap(frm.pBoxX.Width, frm.pBoxX.Height)
+                frm.pBoxX.DrawToBitmap(bmp, New Rectangle(0, 0, bmp.Width, bmp.Height))
+                frm.pBoxR.DrawToBitmap(bmp, New Rectangle(0, 0, bmp.Width, bmp.Height))
+            End Using
+            Assert.Equal(1, PrivateInt(frm, "OOTCounterU") + PrivateInt(frm, "OOTCounterL"))
+            Assert.Equal(0, PrivateInt(frm, "OOTCounter2U") + PrivateInt(frm, "OOTCounter2L"))
+            frm.Close()
+        End Using
+    End Sub
+
+End Class
