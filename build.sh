@@ -12,12 +12,14 @@ SettingsManager/src/SettingsManager.vbproj
 001_DFQCONV/src/DFQCONV.vbproj
 stubs/PCDLRN/PCDLRN.Stub.vbproj
 003_FlexReport2/src/FlexReport2.vbproj
+004_XRMonitor/src/XRMonitor.vbproj
 "
 TESTS="
 tests/DimsManager.Tests
 tests/DFQCONV.Tests
 tests/PCDLRN.Tests
 tests/FlexReport2.Tests
+tests/XRMonitor.Tests
 "
 for p in $PROJECTS $TESTS; do
   dotnet build -nologo -v q -c Debug "$p" || { echo "build failed: $p"; echo "0 passed, 1 failed"; exit 1; }
@@ -37,8 +39,8 @@ for f in glob.glob(sys.argv[1] + "/*.xml"):
     for a in ET.parse(f).getroot().iter("assembly"):
         passed += int(a.get("passed", 0)); failed += int(a.get("failed", 0)) + int(a.get("errors", 0) or 0)
         skipped += int(a.get("skipped", 0))
-if failed == 0 and sys.argv[2] != "0" and passed == 0:
-    failed = 1
+if failed == 0 and sys.argv[2] != "0":
+    failed = 1  # a test run that ended without results (killed, crashed) counts as a failure
 print(f"{passed} passed, {failed} failed" + (f", {skipped} skipped" if skipped else ""))
 sys.exit(1 if failed or sys.argv[2] != "0" else 0)
 PY

@@ -98,8 +98,8 @@ Public Class SQLInterfacS
         TTableM.Columns.Add(TDimName)
         TTableM.Columns.Add(TDimEval)
         TTableM.Columns.Add(TNom)
-        TTableM.Columns.Add(TLT)
         TTableM.Columns.Add(TUT)
+        TTableM.Columns.Add(TLT)
         TTableM.Columns.Add(TMeas)
         TTableM.Columns.Add(TPass)
 
@@ -610,8 +610,8 @@ L0:
         For Each Rw In mDS.Tables(1).Rows
             MeasCount = MeasCount + 1
             ' Local column 5 goes to CH_UT and column 6 to CH_LT; GetReportFromSQL reads CH_UT
-            ' back into 5 and CH_LT into 6, so positions round-trip whatever the local column
-            ' names say.
+            ' back into 5 and CH_LT into 6, so positions round-trip and match the local columns
+            ' UT (5) and LT (6).
             SQLCommandMeas("Measurements", MeasCount, ID + 1, CType(Rw(2), String), CType(Rw(3), String), CType(Rw(4), Double),
                            CType(Rw(5), Double), CType(Rw(6), Double), CType(Rw(7), Double), CType(Rw(8), Boolean))
         Next

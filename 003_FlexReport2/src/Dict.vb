@@ -40,6 +40,8 @@ Namespace Dictionary
         Public Function SaveDict(ByVal FileName As String, ByRef err As String) As Integer
             Try
                 DataGridView1.EndEdit()
+                ' The row being added is handed to the table only when the binding ends its edit.
+                Me.BindingContext(DictSet.Tables(0)).EndCurrentEdit()
                 DictSet.WriteXml(FileName, XmlWriteMode.WriteSchema)
                 Return 0
             Catch ex As Exception

@@ -37,7 +37,7 @@ Public Class frmExcel02
         For Each sFile In A
             ' Only the exact-case suffix and the folder prefix are stripped, so "<app
             ' folder>\Standard.Excel02.xml" becomes "Standard".
-            myName = Replace(Replace(sFile, ".Excel02.xml", ""), My.Application.Info.DirectoryPath & "\", "")
+            myName = Replace(Replace(sFile, ".Excel02.xml", ""), My.Application.Info.DirectoryPath & Path.DirectorySeparatorChar, "")
             comboRules.Items.Add(myName)
             If UCase(myName) = "STANDARD" Then
                 myFound = True

@@ -51,12 +51,13 @@ Public Class frmI_PCDBatch
             ' Inspection names are 1-based because i is incremented first.
             myDims.LoadInspectionFromPCD(CStr(i), CBool(AppSettings.GetSetting("PCDMakeInvisibleOnImport")), CInt(AppSettings.GetSetting("PCDDatumTypePattern")), "C:\Example\flexreport2\flexreport2.txt", CInt(AppSettings.GetSetting("PCDSplitTPAndSize")))
             myDims.LoadInspectionFromTXT("c:\Example\FlexReport2\flexreport2.txt", CStr(i), CInt(AppSettings.GetSetting("DFQDecimalsOverride")), "", 0.0)
-            myDims.CalcDev(0)
-            myDims.CalcSL(0)
-            myDims.CalcOOT(0)
-            myDims.ASCIIGraph(0, CInt(AppSettings.GetSetting("ViewDecimals")))
+            ' i - 1 is the index of the inspection just loaded (the list is cleared before the run).
+            myDims.CalcDev(i - 1)
+            myDims.CalcSL(i - 1)
+            myDims.CalcOOT(i - 1)
+            myDims.ASCIIGraph(i - 1, CInt(AppSettings.GetSetting("ViewDecimals")))
             If CBool(AppSettings.GetSetting("UseAxesDictionary")) Then
-                myDims.ApplyDictionary(0, My.Application.Info.DirectoryPath & "\AxesDict.xml")
+                myDims.ApplyDictionary(i - 1, My.Application.Info.DirectoryPath & "\AxesDict.xml")
             End If
             frmMain.SaveInspections(My.Application.Info.DirectoryPath & "\Inspections.xml")
             frmMain.UpdateStatusBar(0)

@@ -386,6 +386,8 @@ Partial Public Class frmMain
                 Case 1
             End Select
 
+            ' The view is rebuilt from the changed inspection before it is shown.
+            myDims.ToDataSet(TreeView1.SelectedNode.Tag, DataSetView, AppSettings.GetSetting("ViewDecimals"), AppSettings.GetSetting("AnglesVisualization"))
             RefreshView(True)
         End If
     End Sub
@@ -409,6 +411,8 @@ Partial Public Class frmMain
                 Case 1
             End Select
 
+            ' The view is rebuilt from the changed inspection before it is shown.
+            myDims.ToDataSet(TreeView1.SelectedNode.Tag, DataSetView, AppSettings.GetSetting("ViewDecimals"), AppSettings.GetSetting("AnglesVisualization"))
             RefreshView(True)
         End If
     End Sub

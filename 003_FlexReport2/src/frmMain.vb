@@ -56,7 +56,8 @@ Partial Public Class frmMain
     ''' IntPtr.Zero means no matching top-level window, and Nothing for either argument matches any
     ''' value.
     ''' </summary>
-    Public Declare Auto Function FindWindow Lib "USER32.DLL" (ByVal lpClassName As String, ByVal lpWindowName As String) As IntPtr
+    <DllImport("USER32.DLL", CharSet:=CharSet.Auto)> Public Shared Function FindWindow(ByVal lpClassName As String, ByVal lpWindowName As String) As IntPtr
+    End Function
 
 #End Region
 

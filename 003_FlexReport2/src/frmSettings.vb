@@ -7,10 +7,16 @@ Public Class frmSettings
     Public ExportMode As Integer
 
     Private Sub frmSettings_Load(sender As Object, e As EventArgs) Handles Me.Load
+        Me.Text = myLang.GetV("MAIN05")
+        TabPage1.Text = myLang.GetV("GS00")
+        TabPage2.Text = myLang.GetV("MAIN01")
+        TabPage3.Text = myLang.GetV("MAIN02")
         TabPage1.Controls.Add(New usrGeneral)
         Dim usrImport As UserControl = Nothing
+        ' PC-DMIS: the control that inserts the command of the export mode (Text or Q-DAS) in the
+        ' part program.
         Select Case ImportMode
-            Case ImportModes.PCDFile, ImportModes.PCDBatch : usrImport = New usrI_PCDQDAS
+            Case ImportModes.PCDFile : usrImport = If(ExportMode = ExportModes.TXT01, New usrI_PCDText01, New usrI_PCDQDAS)
             Case ImportModes.PCDFileGear : usrImport = New usrI_PCDGear
             Case ImportModes.Calypso : usrImport = New usrI_Calypso
             Case ImportModes.DFQInspPlan : usrImport = New usrI_DFQInspectionPlan

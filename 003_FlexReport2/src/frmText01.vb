@@ -26,7 +26,7 @@ Public Class frmText01
         Dim A As ObjectModel.ReadOnlyCollection(Of String)
         A = My.Computer.FileSystem.GetFiles(My.Application.Info.DirectoryPath, FileIO.SearchOption.SearchTopLevelOnly, "*.Text01.xml")
         For Each sFile In A
-            myName = Replace(Replace(sFile, ".Text01.xml", ""), My.Application.Info.DirectoryPath & "\", "")
+            myName = Replace(Replace(sFile, ".Text01.xml", ""), My.Application.Info.DirectoryPath & IO.Path.DirectorySeparatorChar, "")
             comboRules.Items.Add(myName)
             If UCase(myName) = "STANDARD" Then
                 myFound = True

@@ -175,13 +175,13 @@ Public Class usrE_Excel02
     Private Function FillComboRules() As Boolean
         comboRules.Items.Clear()
         Dim HasStandard As Boolean = False
-        Dim BaseName = Path.GetDirectoryName(Application.ExecutablePath).ToUpper
+        Dim BaseName = Path.GetDirectoryName(Application.ExecutablePath)
         Dim m_files = My.Computer.FileSystem.GetFiles(BaseName, FileIO.SearchOption.SearchTopLevelOnly, "*.Excel02.xml")
         For Each foundFile As String In m_files
             ' The path and name are upper-cased before the prefix and suffix are stripped. For
             ' example, C:\PROG\Line A.Excel02.xml becomes LINE A, so list entries are always upper
             ' case.
-            Dim Name = Replace(Replace(foundFile.ToUpper, ".EXCEL02.XML", ""), BaseName.ToUpper & "\", "")
+            Dim Name = Replace(Replace(foundFile.ToUpper, ".EXCEL02.XML", ""), BaseName.ToUpper & Path.DirectorySeparatorChar, "")
             comboRules.Items.Add(Name)
             ' The comparison is case-insensitive because every entry has already been upper-cased.
             If UCase(Name) = "STANDARD" Then HasStandard = True

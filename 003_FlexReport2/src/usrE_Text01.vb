@@ -113,13 +113,13 @@ Public Class usrE_Text01
     Dim xFile As String
     Dim xRules As String
     Dim Folder As String
-    Folder = System.IO.Path.GetDirectoryName(Application.ExecutablePath).ToUpper
+    Folder = System.IO.Path.GetDirectoryName(Application.ExecutablePath)
     For Each xFile In My.Computer.FileSystem.GetFiles( _
         Folder, _
         FileIO.SearchOption.SearchTopLevelOnly, "*.Text01.xml")
       ' Names are listed in upper case. For example, "C:\APP\Standard.Text01.xml" becomes
       ' "STANDARD".
-      xRules = Replace(Replace(xFile.ToUpper(), ".TEXT01.XML", ""), Folder.ToUpper() + "\", "")
+      xRules = Replace(Replace(xFile.ToUpper(), ".TEXT01.XML", ""), Folder.ToUpper() + System.IO.Path.DirectorySeparatorChar, "")
       comboRules.Items.Add(xRules)
       If UCase(xRules) = "STANDARD" Then vBoth = True
     Next

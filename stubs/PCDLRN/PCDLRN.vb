@@ -26,9 +26,11 @@
 '   Toggle;<field>;<index>;<integer>     GetToggleValue(field, index)
 '   Dimension;<AxisLetter>;<OutputMode>;<Nominal>;<Measured>;<Plus>;<Minus>;<Bonus>;<Max>;<Min>
 '                                        DimensionCommand (numbers with "." as decimal point)
-' A text, value or extra that the file does not give reads as "" (a toggle as 0). Add, PutText,
+' A text or value that the file does not give reads as "" (a toggle as 0); without a Dimension
+' line, DimensionCommand has AxisLetter "" and zeros. Add, PutText,
 ' Mark and ReDraw change the open program and write it back to its file in this layout (comment
-' lines are not kept).
+' lines are not kept; a command's lines come back grouped: Text/TextEx, Value/ValueEx, Toggle,
+' Dimension). Add puts the new command at the end of the program.
 Imports System.Globalization
 Imports System.Runtime.InteropServices
 

@@ -69,7 +69,7 @@ Public Module TestSupport
         End Try
     End Sub
 
-    Private Function MessageText(ByVal f As Form) As String
+    Public Function MessageText(ByVal f As Form) As String
         For Each fi As FieldInfo In f.GetType.GetFields(BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public)
             If fi.FieldType Is GetType(String) AndAlso fi.Name.ToLower.Contains("text") Then
                 Dim s As String = CStr(fi.GetValue(f))

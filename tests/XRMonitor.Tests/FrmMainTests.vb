@@ -15,37 +15,60 @@ Public Class FrmMainTests
         Return insp
     End Function
 
+    Private Shared Sub Export(flr As String, ParamArray insps As clsInspection())
+        Dim src As New clsInspections
+        src.Inspections.AddRange(insps)
+        Assert.True(src.ExportFLR(-1, Path.GetDirectoryName(flr), Path.GetFileName(flr)))
+    End Sub
+
+    ''' <summary>
+    ''' A new work folder with an FLR of four inspections, chosen in the monitor's settings with
+    ''' its two dimensions. The third DIA1 (10.150) is above its limit 10.100.
+    ''' </summary>
+    Private Shared Function NewFLR() As String
+        Dim folder As String = Path.Combine(Path.GetTempPath(), "xrtest_" & Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(folder)
+        Directory.SetCurrentDirectory(folder)
+        Dim flr As String = Path.Combine(folder, "trend.flr")
+        Export(flr, Inspection(10.05, 50.1), Inspection(10.02, 49.8), Inspection(10.15, 50.0), Inspection(9.98, 50.05))
+
+        XRMonitor.My.MySettings.Default.currentFLR = flr
+        XRMonitor.My.MySettings.Default.currentFeature = "DIA1-D"
+        XRMonitor.My.MySettings.Default.currentFeature2 = "LEN2-X"
+        XRMonitor.My.MySettings.Default.MaxViewedItems = 20
+        XRMonitor.My.MySettings.Default.Sample = 1
+        Return flr
+    End Function
+
+    ''' <summary>
+    ''' A message box would block the test: this timer closes it, and the test fails on what
+    ''' follows.
+    ''' </summary>
+    Private Shared Function MessageBoxCloser() As Timer
+        Dim closer As New Timer With {.Interval = 500}
+        AddHandler closer.Tick, Sub()
+                                    For Each f As Form In Application.OpenForms.Cast(Of Form).ToArray
+                                        If f.GetType.Name.Contains("MessageBox") Then f.Close()
+                                    Next
+                                End Sub
+        closer.Start()
+        Return closer
+    End Function
+
     Private Shared Function PrivateInt(frm As frmMain, name As String) As Integer
         Return CInt(GetType(frmMain).GetField(name, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(frm))
     End Function
 
     <Fact>
     Public Sub LoadOfAnExportedFLR_FillsListsLimitsAndShareInTolerance()
-        Dim folder As String = Path.Combine(Path.GetTempPath(), "xrtest_" & Guid.NewGuid().ToString("N"))
-        Directory.CreateDirectory(folder)
-        Directory.SetCurrentDirectory(folder)
-
-        ' Four inspections: the third DIA1 (10.150) is above its limit 10.100.
-        Dim src As New clsInspections
-        src.Inspections.Add(Inspection(10.05, 50.1))
-        src.Inspections.Add(Inspection(10.02, 49.8))
-        src.Inspections.Add(Inspection(10.15, 50.0))
-        src.Inspections.Add(Inspection(9.98, 50.05))
-        Assert.True(src.ExportFLR(-1, folder, "trend.flr"))
-
-        XRMonitor.My.MySettings.Default.currentFLR = Path.Combine(folder, "trend.flr")
-        XRMonitor.My.MySettings.Default.currentFeature = "DIA1"
-        XRMonitor.My.MySettings.Default.currentFeature2 = "LEN2"
-        XRMonitor.My.MySettings.Default.MaxViewedItems = 20
-        XRMonitor.My.MySettings.Default.Sample = 1
-
-        Using frm As New frmMain
+        NewFLR()
+        Using closer As Timer = MessageBoxCloser(), frm As New frmMain
             frm.Show()
             Application.DoEvents()
 
-            Assert.Equal(New String() {"DIA1", "LEN2"}, frm.lstDims.Items.Cast(Of Object).Select(Function(o) o.ToString).ToArray)
+            Assert.Equal(New String() {"DIA1-D", "LEN2-X"}, frm.lstDims.Items.Cast(Of Object).Select(Function(o) o.ToString).ToArray)
             Assert.Equal(2, frm.lstDims2.Items.Count)
-            Assert.Equal("LEN2", frm.lstDims2.SelectedItem.ToString)
+            Assert.Equal("LEN2-X", frm.lstDims2.SelectedItem.ToString)
 
             ' The limits table of the first dimension, and the second one's limits.
             Dim rows = frm.DataSet1.Tables(0).Rows.Cast(Of DataRow).ToDictionary(Function(r) r(0).ToString, Function(r) r(1).ToString)
@@ -63,6 +86,28 @@ Public Class FrmMainTests
             End Using
             Assert.Equal(1, PrivateInt(frm, "OOTCounterU") + PrivateInt(frm, "OOTCounterL"))
             Assert.Equal(0, PrivateInt(frm, "OOTCounter2U") + PrivateInt(frm, "OOTCounter2L"))
+            frm.Close()
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub InspectionAppendedToTheFile_IsShownAtTheNextTimerTick()
+        Dim flr As String = NewFLR()
+        Using closer As Timer = MessageBoxCloser(), frm As New frmMain
+            frm.Show()
+            Application.DoEvents()
+
+            Export(flr, Inspection(10.07, 50.0))
+            ' The write time is moved on so that it is later than the load even on a coarse clock.
+            File.SetLastWriteTime(flr, Now.AddSeconds(5))
+            Dim until As Date = Now.AddSeconds(6)
+            While frm.graphX.Count < 5 And Now < until
+                Application.DoEvents()
+                Threading.Thread.Sleep(50)
+            End While
+
+            Assert.Equal(New Double() {10.05, 10.02, 10.15, 9.98, 10.07}, frm.graphX.ToArray)
+            Assert.EndsWith("(5 ispezioni)", frm.labInfo.Text)
             frm.Close()
         End Using
     End Sub

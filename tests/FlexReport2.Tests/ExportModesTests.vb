@@ -1,0 +1,235 @@
+''' <summary>
+''' The main window's export modes, run from its Run button through their dialogs to their files,
+''' the settings window's rule editors whose files the exports read, and Manipulate > Filter and
+''' Re-order. The main window opens on the exchange file's inspection (DIAM1 in tolerance, POS1
+''' out of tolerance); each dialog that shows is handed to onDialog once, message boxes are closed.
+''' </summary>
+Public Class ExportModesTests
+    Private OutDir As String
+
+    Private Sub Run(ByVal onMain As Action(Of frmMain), ByVal onDialog As Action(Of Form))
+        OutDir = Prepare(Exchange, "LoadLastDimensions", "True")
+        WriteInspectionsXml(Exchange)
+        Dim seen As New List(Of Form)
+        Dim t As New Timer With {.Interval = 200}
+        AddHandler t.Tick,
+            Sub()
+                For Each f As Form In Application.OpenForms.Cast(Of Form).ToList
+                    If f.GetType.Name.Contains("MessageBox") Then
+                        Messages.Add(MessageText(f))
+                        f.Close()
+                    ElseIf Not TypeOf f Is frmMain AndAlso f.Visible AndAlso Not seen.Contains(f) Then
+                        seen.Add(f)
+                        onDialog(f)
+                    End If
+                Next
+            End Sub
+        t.Start()
+        Try
+            RunMain({}, onMain)
+        Finally
+            t.Dispose()
+            For Each f As Form In Application.OpenForms.Cast(Of Form).ToList
+                f.Close()
+            Next
+        End Try
+    End Sub
+
+    Private Shared Sub Export(ByVal m As frmMain, ByVal mode As ExportModes)
+        m.lstModulesExport.SelectedIndex = mode
+        m.butExportRun.PerformClick()
+    End Sub
+
+    ''' <summary>The settings control of that name, its tab page selected as a click shows it.</summary>
+    Private Shared Function Shown(ByVal f As Form, ByVal name As String) As Control
+        Dim u As Control = f.Controls.Find(name, True).Single
+        CType(u.Parent.Parent, TabControl).SelectedTab = u.Parent
+        Return u
+    End Function
+
+    Private Shared Function Cells(ByVal file As String) As List(Of String)
+        Using p As New OfficeOpenXml.ExcelPackage(New FileInfo(file))
+            Return p.Workbook.Worksheets.SelectMany(Function(ws) ws.Cells.Select(Function(c) CStr(c.Text))).ToList
+        End Using
+    End Function
+
+    ''' <summary>The dimension names that the main window's grid shows, after the calculations
+    ''' that an import runs (the saved inspection holds none).</summary>
+    Private Shared Function Names(ByVal m As frmMain) As String
+        Return String.Join(",", m.DataGridView2.Rows.Cast(Of DataGridViewRow).Where(Function(r) Not r.IsNewRow).Select(Function(r) CStr(r.Cells("Nome").Value)))
+    End Function
+
+    Private Shared Sub Calculate()
+        modMain.myDims.CalcDev(-1)
+        modMain.myDims.CalcSL(-1)
+        modMain.myDims.CalcOOT(-1)
+    End Sub
+
+    <Fact>
+    Public Sub DfqExportWritesToTheFolderOfTheDialog()
+        Run(Sub(m) Export(m, ExportModes.QDAS),
+            Sub(f)
+                Dim d As frmQDAS = f
+                d.chkOverride.Checked = True
+                d.txtDFQFolder.Text = OutDir
+                d.txtDFQName.Text = "shaft.dfq"
+                d.OK_Button.PerformClick()
+            End Sub)
+        Assert.Empty(Messages)
+        Assert.Contains("10.012", File.ReadAllText(Directory.GetFiles(OutDir, "shaft*.dfq").Single))
+    End Sub
+
+    <Fact>
+    Public Sub Excel01ExportWritesTheCellsOfItsRules()
+        Dim rules As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid.ToString("N") & ".Excel01.xml")
+        Dim ds As New DataSet
+        ds.Tables.Add("Table1").Columns.AddRange({New DataColumn("Nome"), New DataColumn("Foglio"), New DataColumn("Cella")})
+        ds.Tables(0).Rows.Add("Part", "", "A1")
+        ds.Tables.Add("Table2").Columns.AddRange({New DataColumn("Foglio"), New DataColumn("Cella Mea")})
+        ds.Tables(1).Rows.Add("", "B2")
+        ds.WriteXml(rules)
+        Dim dst As String = ""
+        Run(Sub(m) Export(m, ExportModes.Excel01),
+            Sub(f)
+                Dim d As frmExcel01 = f
+                dst = Path.Combine(OutDir, "report.xlsx")
+                d.ComboBox2.Text = rules
+                d.ComboBox3.Text = dst
+                d.OK_Button.PerformClick()
+            End Sub)
+        Assert.Empty(Messages)
+        Assert.Equal({"SHAFT-01", "10.012"}, Cells(dst).Where(Function(s) s <> "").ToArray)
+    End Sub
+
+    <Fact>
+    Public Sub Excel02RulesSavedInTheSettingsAreReadByTheExport()
+        Dim dst As String = ""
+        Run(Sub(m)
+                m.lstModulesExport.SelectedIndex = ExportModes.Excel02
+                m.PreferencesToolStripMenuItem.PerformClick()
+                Export(m, ExportModes.Excel02)
+            End Sub,
+            Sub(f)
+                If TypeOf f Is frmSettings Then
+                    Dim u As usrE_Excel02 = Shown(f, "usrE_Excel02")
+                    u.comboRules.Text = "X8"
+                    u.CheckBoxSingle.Checked = True
+                    u.CheckBoxCumulative.Checked = False
+                    u.butSave.PerformClick()
+                    f.Close()
+                Else
+                    Dim d As frmExcel02 = f
+                    dst = Path.Combine(OutDir, "report.xlsx")
+                    d.comboRules.SelectedItem = d.comboRules.Items.Cast(Of String).Single(Function(s) s.ToUpper = "X8")
+                    d.comboDst.Text = dst
+                    d.OK_Button.PerformClick()
+                End If
+            End Sub)
+        Assert.Empty(Messages)
+        Assert.Contains("10.012", Cells(dst))
+    End Sub
+
+    <Fact>
+    Public Sub TextRulesSavedAndPreviewedInTheSettingsAreReadByTheExport()
+        Dim dst As String = "", preview As String = ""
+        Run(Sub(m)
+                m.lstModulesExport.SelectedIndex = ExportModes.TXT01
+                m.PreferencesToolStripMenuItem.PerformClick()
+                Export(m, ExportModes.TXT01)
+            End Sub,
+            Sub(f)
+                If TypeOf f Is frmSettings Then
+                    Dim u As usrE_Text01 = Shown(f, "usrE_Text01")
+                    u.comboRules.Text = "T8"
+                    u.txtDimLineMask.Text = "$NAME$=$MEA$"
+                    u.butSave.PerformClick()
+                    u.TabControl1.SelectedTab = u.butGenerate.Parent
+                    u.butGenerate.PerformClick()
+                    preview = u.txtPreview.Text
+                    f.Close()
+                Else
+                    Dim d As frmText01 = f
+                    dst = Path.Combine(OutDir, "report.txt")
+                    d.comboRules.SelectedItem = d.comboRules.Items.Cast(Of String).Single(Function(s) s.ToUpper = "T8")
+                    d.comboDst.Text = dst
+                    d.OK_Button.PerformClick()
+                End If
+            End Sub)
+        Assert.Empty(Messages)
+        Assert.Contains("DIAM1 10.012", preview)
+        Assert.Contains("DIAM1 10.012", File.ReadAllLines(dst))
+    End Sub
+
+    <Fact>
+    Public Sub QdsExportWritesTheFileOfItsSetting()
+        Dim dst As String = ""
+        Run(Sub(m)
+                dst = Path.Combine(OutDir, "report.txt")
+                modMain.AppSettings.SaveSetting("IOFMQDSExportName", dst)
+                Export(m, ExportModes.IOFM_QDS)
+            End Sub, Nothing)
+        Assert.Empty(Messages)
+        Assert.Contains("NAM =POS1", File.ReadAllText(dst))
+    End Sub
+
+    <Fact>
+    Public Sub FlrExportWritesTheFileOfTheDialog()
+        Run(Sub(m) Export(m, ExportModes.FLR),
+            Sub(f)
+                Dim d As frmE_FLR = f
+                d.comboDst.Text = Path.Combine(OutDir, "shaft.flr")
+                d.OK_Button.PerformClick()
+            End Sub)
+        Assert.Empty(Messages)
+        Assert.Contains("0.137", File.ReadAllText(Path.Combine(OutDir, "shaft.flr")))
+    End Sub
+
+    <Fact>
+    Public Sub AxesDictionarySavedInTheSettingsIsAppliedByTheLibrary()
+        Run(Sub(m) m.PreferencesToolStripMenuItem.PerformClick(),
+            Sub(f)
+                Dim u As usrGeneral = Shown(f, "usrGeneral")
+                CType(u.Dict1.DataGridView1.DataSource, DataTable).Rows.Add("D", "DIA")
+                u.butSave.PerformClick()
+                f.Close()
+            End Sub)
+        Assert.Empty(Messages)
+        modMain.myDims.ApplyDictionary(-1, Path.Combine(AppDir, "AxesDict.xml"))
+        Assert.Equal("DIA", modMain.myDims.Inspections(0).Dimensions(0).Axis)
+    End Sub
+
+    <Theory>
+    <InlineData(False, "POS1")>
+    <InlineData(True, "")>
+    Public Sub FilterKeepsTheDimensionsOutsideTheUsageLimits(ByVal filterOOT As Boolean, ByVal kept As String)
+        Dim view As String = ""
+        Run(Sub(m)
+                Calculate()
+                m.TreeView1.SelectedNode = m.TreeView1.Nodes(0).Nodes(0)
+                m.OnToleranceUsageToolStripMenuItem.PerformClick()
+                view = Names(m)
+            End Sub,
+            Sub(f)
+                Dim d As frmFilter = f
+                d.numUpper.Value = 50
+                d.numLower.Value = 50
+                d.RadioButton2.Checked = filterOOT
+                d.RadioButton1.Checked = Not filterOOT
+                d.OK_Button.PerformClick()
+            End Sub)
+        Assert.Equal(kept, view)
+    End Sub
+
+    <Fact>
+    Public Sub ReorderPutsTheOutOfToleranceDimensionFirst()
+        Dim view As String = ""
+        Run(Sub(m)
+                Calculate()
+                m.TreeView1.SelectedNode = m.TreeView1.Nodes(0).Nodes(0)
+                m.OnCriticityToolStripMenuItem.PerformClick()
+                view = Names(m)
+            End Sub,
+            Sub(f) CType(f, frmSort).OK_Button.PerformClick())
+        Assert.Equal("POS1,DIAM1", view)
+    End Sub
+End Class

@@ -1,0 +1,180 @@
+''' <summary>
+''' The jobs that run through the measuring host's stand-in (stubs/PCDLRN): a part program file
+''' that the test writes is opened by writing its name in PCDLRN.active in the program's folder
+''' (which also makes the FindWindow stand-in report the host's window); each test deletes it.
+''' </summary>
+Public Class HostJobsTests
+    Implements IDisposable
+
+    Private ReadOnly Active As String = Path.Combine(AppDir, "PCDLRN.active")
+
+    ' A comment, a size, and a position of a feature control frame with datums A and B.
+    Private Shared ReadOnly Program As String() = {
+        "PartName;SHAFT-01",
+        "SerialNumber;SN42",
+        "RevisionNumber;C",
+        "MinusTolerancesShowNegative;False",
+        "Command;170;;True;False",
+        "Toggle;190;0;2",
+        "Text;189;1;Bore check",
+        "Command;1202;DIA1;True;True",
+        "Text;3;1;CIR1",
+        "Dimension;D;0;20;20.01;0.05;0.05;0;0;0",
+        "Command;184;FCF1;True;False",
+        "Toggle;165;0;1",
+        "Toggle;708;0;2",
+        "Text;3;1;CIR2",
+        "Text;703;1;A",
+        "Text;703;2;B",
+        "Value;708;0;POS",
+        "Value;685;1;1:CIR2",
+        "Value;688;1;0.03",
+        "Value;693;1;0.1",
+        "Value;658;1;0.02",
+        "Text;690;1;X",
+        "Value;691;1;10",
+        "Value;692;1;10.01"}
+
+    ''' <summary>Writes the part program in the folder and makes it the active one.</summary>
+    Private Function Open(ByVal folder As String, ByVal lines As String()) As String
+        Dim prg As String = Path.Combine(folder, "SHAFT.PRG")
+        File.WriteAllLines(prg, lines)
+        File.WriteAllText(Active, prg & vbLf)
+        Return prg
+    End Function
+
+    ''' <summary>The host jobs write the exchange file under one spelling of the install folder
+    ''' and read it under another (both opened with "/" here, while File.Exists looks for a name
+    ''' with "\" as such): each name given is made to lead to the file that Prepare wrote, as
+    ''' run.sh's links do, unless it already does.</summary>
+    Private Shared Sub LinkToExchangeFile(ParamArray names As String())
+        Const target As String = "c:/Hexagon/FlexReport2/flexreport2.txt"
+        For Each name As String In names
+            Dim mark As String = Guid.NewGuid.ToString
+            File.WriteAllText(target, mark)
+            If File.Exists(name) AndAlso File.ReadAllText(name) = mark Then Continue For
+            If name.Contains("/") Then Directory.CreateDirectory(Path.GetDirectoryName(name))
+            Process.Start("ln", "-sfn """ & Path.GetFullPath(target) & """ """ & name & """").WaitForExit()
+        Next
+    End Sub
+
+    ''' <summary>Runs work while a timer closes the message boxes it shows and keeps their texts.</summary>
+    Private Shared Sub ClosingMessages(ByVal work As Action)
+        Dim t As New Timer With {.Interval = 200}
+        AddHandler t.Tick,
+            Sub()
+                For Each f As Form In Application.OpenForms.Cast(Of Form).ToList
+                    If f.GetType.Name.Contains("MessageBox") Then
+                        Messages.Add(MessageText(f))
+                        f.Close()
+                    End If
+                Next
+            End Sub
+        t.Start()
+        Try
+            work()
+        Finally
+            t.Dispose()
+        End Try
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        File.Delete(Active)
+    End Sub
+
+    <Fact>
+    Public Sub PcdToFlrWritesTheDimensionsOfTheActivePartProgram()
+        Dim outDir As String = Prepare(Exchange)
+        LinkToExchangeFile("C:/hexagon/flexreport2/flexreport2.txt")
+        Open(outDir, Program)
+        RunMain({"/PCD->FLR", "/PATH=" & outDir, "/FILE=shaft.flr"})
+        Assert.Empty(Messages)
+        Dim flr As String() = File.ReadAllLines(Path.Combine(outDir, "shaft.flr"))
+        Assert.Equal({"C1=SHAFT-01", "C2=SN42", "C3=C"}, flr.Take(3))
+        Assert.Equal({"$Bore check",
+                      "          ,DIA1,0,D,20,0.05,-0.05,20.01,0,0",
+                      "          ,FCF1,0,POS,0,0.12,0,0.03,1,0",
+                      "          ,FCF1,0,X,10,0,0,10.01,1,1",
+                      "$END$"}, flr.Skip(Array.IndexOf(flr, "$END$") + 1))
+    End Sub
+
+    <Fact>
+    Public Sub PcdModuleStopsWhenTheHostHasNoPartProgramOpen()
+        Dim outDir As String = Prepare(Exchange)
+        File.WriteAllText(Active, "")
+        RunMain({"/PCD->FLR", "/PATH=" & outDir, "/FILE=shaft.flr"})
+        Assert.Equal({myLang.GetV("MSG04")}, Messages)
+        Assert.False(File.Exists(Path.Combine(outDir, "shaft.flr")))
+    End Sub
+
+    <Fact>
+    Public Sub MainWindowLiveImportShowsTheDimensions()
+        Dim outDir As String = Prepare(Exchange)
+        LinkToExchangeFile("C:/appvendor/flexreport2/flexreport2.txt", "c:/AppVendor/FlexReport2/flexreport2.txt", "c:\AppVendor\FlexReport2\flexreport2.txt")
+        Open(outDir, Program)
+        Dim names As New List(Of String)
+        RunMain({},
+            Sub(m)
+                m.lstModulesImport.SelectedIndex = ImportModes.PCDFile
+                m.ButImportRun.PerformClick()
+                For Each r As DataGridViewRow In m.DataGridView2.Rows
+                    names.Add(r.Cells("Nome").Value & " " & r.Cells("Asse").Value & " " & r.Cells("Misurato").Value)
+                Next
+            End Sub)
+        Assert.Empty(Messages)
+        Assert.Equal({"DIA1 D 20.010", "FCF1 POS 0.030", " X 10.010"}, names)
+    End Sub
+
+    <Fact>
+    Public Sub CreateCommandButtonAddsItsCommandToTheActivePartProgram()
+        Dim outDir As String = Prepare(Exchange)
+        Dim prg As String = Open(outDir, Program)
+        Using f As New frmSQL
+            ClosingMessages(Sub()
+                                f.Show()
+                                f.butPCDMIS.PerformClick()
+                            End Sub)
+        End Using
+        Assert.Equal({myLang.GetV("G36")}, Messages)
+        Dim lines As String() = File.ReadAllLines(prg)
+        Assert.Equal({"Command;12346;;True;False", "Text;2;0;SQL_EXPORT", "Text;195;1;Main",
+                      "Text;152;1;C:\Hexagon\FlexReport2\FlexReport2.bas", "Text;133;1;MODE",
+                      "Text;134;1;""SQL"""}, lines.Skip(Array.IndexOf(lines, "Command;12346;;True;False")))
+    End Sub
+
+    ''' <summary>The batch import of two part programs: the main window lists both, and the
+    ''' second one shows its own deviation and out-of-tolerance value.</summary>
+    <Fact>
+    Public Sub BatchImportCalculatesEachPartProgram()
+        Dim outDir As String = Prepare(Exchange)
+        LinkToExchangeFile("C:/Example/flexreport2/flexreport2.txt", "c:/Example/FlexReport2/flexreport2.txt", "c:\Example\FlexReport2\flexreport2.txt")
+        File.WriteAllText(Active, "")
+        For Each p As String() In {({"A", "20.01"}), ({"B", "20.2"})}
+            File.WriteAllLines(Path.Combine(outDir, p(0) & ".PRG"), {"PartName;" & p(0), "Command;1202;DIA1;True;True", "Dimension;D;0;20;" & p(1) & ";0.05;0.05;0;0;0"})
+        Next
+        Dim rows As New List(Of String)
+        RunMain({},
+            Sub(m)
+                Dim t As New Timer With {.Interval = 300}
+                AddHandler t.Tick,
+                    Sub()
+                        For Each b As frmI_PCDBatch In Application.OpenForms.OfType(Of frmI_PCDBatch).Where(Function(f) f.Visible AndAlso f.Button2.Enabled).ToList
+                            b.DataSet1.Tables(0).Rows.Add("A.PRG", outDir)
+                            b.DataSet1.Tables(0).Rows.Add("B.PRG", outDir)
+                            b.Button2.PerformClick()
+                        Next
+                    End Sub
+                t.Start()
+                m.lstModulesImport.SelectedIndex = ImportModes.PCDBatch
+                m.ButImportRun.PerformClick()
+                t.Dispose()
+                m.TreeView1.SelectedNode = m.TreeView1.Nodes(0).Nodes(1)
+                For Each r As DataGridViewRow In m.DataGridView2.Rows
+                    rows.Add(r.Cells("Nome").Value & " " & r.Cells("Misurato").Value & " " & r.Cells("Deviazione").Value & " " & r.Cells("OOT").Value)
+                Next
+                rows.Add(m.TreeView1.Nodes(0).Nodes.Count & " programs")
+            End Sub)
+        Assert.Empty(Messages)
+        Assert.Equal({"DIA1 20.200 0.200 0.150", "2 programs"}, rows)
+    End Sub
+End Class
