@@ -146,11 +146,7 @@ Partial Public Class clsInspections
                 If Not IsNumeric(line.Substring(1, eq - 1)) Then Continue For
                 Dim n As Integer = CInt(line.Substring(1, eq - 1))
                 If Insp Is Nothing Then
-                    Insp = New clsInspection
-                    Insp.InspId = InspID
-                    Insp.InspParents = ""
-                    Insp.InspDate = Now
-                    mInspections.Add(Insp)
+                    Insp = NewLoaderInspection(InspID)
                 End If
                 Dim Tf As New clsTraceField
                 Tf.Value = line.Substring(eq + 1)
@@ -217,11 +213,7 @@ Partial Public Class clsInspections
         If Not My.Computer.FileSystem.FileExists(FileName) Then Return False
         Dim Crit As String() = If(Criteria, "").Split(New Char() {","c, ";"c, " "c}, StringSplitOptions.RemoveEmptyEntries)
 
-        Dim Insp As New clsInspection
-        Insp.InspId = InspID
-        Insp.InspParents = ""
-        Insp.InspDate = Now
-        mInspections.Add(Insp)
+        Dim Insp As clsInspection = NewLoaderInspection(InspID)
 
         Dim Section As String = ""
         For Each line As String In File.ReadAllLines(FileName, System.Text.Encoding.Default)
@@ -264,15 +256,7 @@ Partial Public Class clsInspections
         Next
 
         ' Date, time and timestamp of the reading, as the other loaders add them.
-        Dim Tf1 As New clsTraceField
-        Tf1.Name = "Date" : Tf1.KField = "" : Tf1.Value = Format(Insp.InspDate, "yyyy/MM/dd")
-        Insp.TraceFields.Add(Tf1)
-        Dim Tf2 As New clsTraceField
-        Tf2.Name = "Time" : Tf2.KField = "" : Tf2.Value = Format(Insp.InspDate, "HH:mm:ss")
-        Insp.TraceFields.Add(Tf2)
-        Dim Tf3 As New clsTraceField
-        Tf3.Name = "Timestamp" : Tf3.KField = "" : Tf3.Value = Format(Insp.InspDate, "yyyy/MM/dd HH:mm:ss")
-        Insp.TraceFields.Add(Tf3)
+        AddLoaderDateFields(Insp, Insp.InspDate)
         Return True
     End Function
 
