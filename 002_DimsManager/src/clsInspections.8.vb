@@ -9,7 +9,8 @@ Partial Public Class clsInspections
 
     ''' <summary>
     ''' Reads a QDS report as IOFM_QDS writes it: blocks "$ELE (NAM =name,...)" ... "$END" whose
-    ''' rows are 'axis',nominal,upper tol,lower tol,measured,... Outside the blocks, a line
+    ''' rows are 'axis',nominal,upper tol,lower tol,measured,..., each named element-axis as the
+    ''' other readers name a characteristic (CIR1-D). Outside the blocks, a line
     ''' "descriptor=value" (the value may be in single quotes) gives a trace field when the
     ''' descriptor is one of TFDescriptors; its name and K-field come from TFNames and TFKFields at
     ''' the same position. The file has no criticity, so Criteria and TolUsage change nothing.
@@ -34,7 +35,9 @@ Partial Public Class clsInspections
             ElseIf EleName <> "" And line.StartsWith("'") Then
                 Dim f As String() = line.Split(",")
                 If f.Length >= 5 Then
-                    myInsp.Dimensions.Add(NewLoaderDim(EleName, f(0).Trim.Trim("'"c).Trim, f(1), f(2), f(3), f(4), ""))
+                    Dim myDim As clsDimension = NewLoaderDim(EleName, f(0).Trim.Trim("'"c).Trim, f(1), f(2), f(3), f(4), "")
+                    myDim.FeatureName = EleName & "-" & myDim.Axis
+                    myInsp.Dimensions.Add(myDim)
                 End If
             ElseIf line.Contains("=") Then
                 Dim d As Integer = Array.IndexOf(Desc_Vec, line.Split("=")(0).Trim)
