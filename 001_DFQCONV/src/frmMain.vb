@@ -112,6 +112,8 @@ Public Class frmMain
     End Sub
 
     Private Sub Timer1_Tick(sender As Object, e As EventArgs) Handles timer1.Tick
+        ' Every instance's timer ticks, so the saved listening state decides whether files go.
+        If AppSettings.GetSetting("IsListening") <> "Y" Then Exit Sub
         ' Switches the status colour on every tick as a visible sign of polling. Any other colour,
         ' such as the initial one, becomes Green.
         If Application.OpenForms().OfType(Of frmMain).Any Then

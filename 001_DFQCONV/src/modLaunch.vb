@@ -7,9 +7,13 @@ Module modLaunch
 	Sub Main()
 		Dim NN As Integer = 0
 		For Each p As Process In Process.GetProcesses
-			If InStr(UCase(p.ProcessName), "FLEXREPORT2_FILEMONITOR") > 0 Then
-				NN += 1
-			End If
+			Try
+				If InStr(UCase(p.ProcessName), "FLEXREPORT2_FILEMONITOR") > 0 Then
+					NN += 1
+				End If
+			Catch ex As InvalidOperationException
+				' A process that ended while the list was read is not a running copy.
+			End Try
 		Next
 		' The running copy matches its own name, so two or more matches means another copy is
 		' already running.

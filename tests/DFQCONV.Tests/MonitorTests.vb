@@ -65,6 +65,28 @@ Public Class MonitorTests
     End Sub
 
     ''' <summary>
+    ''' Off-line (Stop Listening saved IsListening = N), a tick of any instance's timer leaves the
+    ''' file in the source folder and hands nothing over.
+    ''' </summary>
+    <Fact>
+    Public Sub OffLineTickHandsNothingOver()
+        Dim work = NewWorkFolder()
+        LayOutConverterPath(work)
+        Dim src = Path.Combine(work, "in")
+        Directory.CreateDirectory(src)
+        File.WriteAllText(Path.Combine(src, "a.txt"), "x")
+        SetSettings(work, src, "*.txt", work, "-c ""echo $0 > handed.txt""", 4)
+        AppSettings.SaveSetting("IsListening", "N")
+
+        Using form As New frmMain
+            Tick(form)
+        End Using
+
+        Assert.True(File.Exists(Path.Combine(src, "a.txt")))
+        Assert.False(File.Exists(Path.Combine(work, "handed.txt")))
+    End Sub
+
+    ''' <summary>
     ''' Behind the password, the window's Save Settings writes folders, pattern, command and mode to
     ''' SettingsFileMonitor.xml in the program's folder, and the start-up load reads them back.
     ''' </summary>
