@@ -113,6 +113,7 @@ Public Class frmMain
 
         If myDims.Inspections.Count = 0 Then
             MsgBox("No measurements loaded!", MsgBoxStyle.Exclamation)
+            Exit Sub
         End If
 
         ' The write time is read after loading, so the timer reloads only when the file changes

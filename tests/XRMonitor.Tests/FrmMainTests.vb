@@ -90,6 +90,24 @@ Public Class FrmMainTests
         End Using
     End Sub
 
+    ''' <summary>
+    ''' An FLR without a measurement block gives the code's message, and the window stays up with
+    ''' empty lists.
+    ''' </summary>
+    <Fact>
+    Public Sub LoadOfAnFLRWithoutMeasurements_ShowsTheMessageAndKeepsTheWindow()
+        Dim flr As String = NewFLR()
+        File.WriteAllText(flr, "")
+        Using closer As Timer = MessageBoxCloser(), frm As New frmMain
+            frm.Show()
+            Application.DoEvents()
+
+            Assert.True(frm.Visible)
+            Assert.Equal(0, frm.lstDims.Items.Count)
+            frm.Close()
+        End Using
+    End Sub
+
     <Fact>
     Public Sub InspectionAppendedToTheFile_IsShownAtTheNextTimerTick()
         Dim flr As String = NewFLR()
