@@ -207,16 +207,24 @@ Partial Public Class clsInspections
     ''' of 99999 (upper) or -99999 (lower) marks a one-sided dimension: that tolerance is unused.
     ''' Criteria (a list such as "2,3") and TolUsage (a percentage, 0 = all) choose the rows
     ''' kept: a row is kept when its criticity is in the list or its tolerance usage exceeds
-    ''' TolUsage; with neither given every row is kept. Returns False when the file is missing.
+    ''' TolUsage; with neither given every row is kept. Returns False when the file is missing or
+    ''' unreadable.
     ''' </summary>
     Public Function LoadInspectionFromTXT(ByVal FileName As String, ByVal InspID As String, ByVal Decimals As Integer, ByVal Criteria As String, ByVal TolUsage As Double) As Boolean
         If Not My.Computer.FileSystem.FileExists(FileName) Then Return False
         Dim Crit As String() = If(Criteria, "").Split(New Char() {","c, ";"c, " "c}, StringSplitOptions.RemoveEmptyEntries)
+        ' A name that exists but cannot be read (a link to no file) counts as missing.
+        Dim Lines As String()
+        Try
+            Lines = File.ReadAllLines(FileName, System.Text.Encoding.Default)
+        Catch ex As Exception
+            Return False
+        End Try
 
         Dim Insp As clsInspection = NewLoaderInspection(InspID)
 
         Dim Section As String = ""
-        For Each line As String In File.ReadAllLines(FileName, System.Text.Encoding.Default)
+        For Each line As String In Lines
             If line.StartsWith("#") Then
                 Section = line.Trim
                 Continue For

@@ -35,6 +35,9 @@ Public Class frmI_PCDBatch
 
         ' A second click would call RunWorkerAsync on the busy worker, which throws.
         Button2.Enabled = False
+        ' The window that opened this dialog: on this worker thread the name frmMain would stand
+        ' for another (default) instance, not the one on screen.
+        Dim mfrmMain As frmMain = Me.Owner
         Dim i As Integer
         i = 0
         For Each Row As DataRow In DataSet1.Tables(0).Rows
@@ -59,9 +62,9 @@ Public Class frmI_PCDBatch
             If CBool(AppSettings.GetSetting("UseAxesDictionary")) Then
                 myDims.ApplyDictionary(i - 1, My.Application.Info.DirectoryPath & "\AxesDict.xml")
             End If
-            frmMain.SaveInspections(My.Application.Info.DirectoryPath & "\Inspections.xml")
-            frmMain.UpdateStatusBar(0)
-            myDims.ToDataSet(0, frmMain.DataSetView, CInt(AppSettings.GetSetting("ViewDecimals")), CInt(AppSettings.GetSetting("AnglesVisualization")))
+            mfrmMain.SaveInspections(My.Application.Info.DirectoryPath & "\Inspections.xml")
+            mfrmMain.UpdateStatusBar(0)
+            myDims.ToDataSet(0, mfrmMain.DataSetView, CInt(AppSettings.GetSetting("ViewDecimals")), CInt(AppSettings.GetSetting("AnglesVisualization")))
             Me.Button2.Text = "Progress : " & CInt(100 * i / DataSet1.Tables(0).Rows.Count) & " %"
         Next Row
 

@@ -199,7 +199,7 @@ Partial Public Class frmMain
                 Dim myI_PCDBatch As New frmI_PCDBatch()
                 ' The batch dialog does its own loading. This branch only refreshes the view
                 ' afterwards; it does not recalculate or update the status bar.
-                myI_PCDBatch.ShowDialog()
+                myI_PCDBatch.ShowDialog(Me)
                 Call RefreshView(True)
 
             Case ImportModes.Klingelnberg

@@ -166,7 +166,7 @@ Public Class usrE_Text01
                            "Time : $Time$"
       txtDimNameMask.Text = "$NAME$               $REF$"
       txtDimLineMask.Text = "  $AXIS$     $NOM$     $UT$    $LT$     $MEA$    $DEV$     $OOT$"
-      txtComment.Text = "$COMMENT"
+      txtComment.Text = "$COMMENT$"
       txtDecimals.Text = "3"
       comboPatterMode.SelectedIndex = 0
       comboZeroTols.SelectedIndex = 0

@@ -21,6 +21,16 @@ Public Class ConverterTests
         Assert.Contains("DIAM1", text)
         Assert.Contains("0.137", text)
     End Sub
+
+    <Fact>
+    Public Sub MissingExchangeFileEndsInTheCodesMessage()
+        Dim outDir As String = Prepare(Exchange)
+        ' What run.sh leaves when no exchange file was put there: the links of its names dangle.
+        File.Delete("c:/Hexagon/FlexReport2/flexreport2.txt")
+        RunMain({"/DFQ", "/PATH=" & outDir, "/FILE=shaft.dfq"})
+        Assert.Equal({"Error loading text file c:\Hexagon\FlexReport2\flexreport2.txt!"}, Messages.ToArray)
+        Assert.Empty(Directory.GetFiles(outDir))
+    End Sub
 End Class
 
 Public Class ConverterRulesTests

@@ -168,6 +168,7 @@ Public Class HostJobsTests
                 m.lstModulesImport.SelectedIndex = ImportModes.PCDBatch
                 m.ButImportRun.PerformClick()
                 t.Dispose()
+                rows.Add(String.Join(" ", m.stLab2.Text.Split(" "c).Take(3)))
                 m.TreeView1.SelectedNode = m.TreeView1.Nodes(0).Nodes(1)
                 For Each r As DataGridViewRow In m.DataGridView2.Rows
                     rows.Add(r.Cells("Nome").Value & " " & r.Cells("Misurato").Value & " " & r.Cells("Deviazione").Value & " " & r.Cells("OOT").Value)
@@ -175,6 +176,6 @@ Public Class HostJobsTests
                 rows.Add(m.TreeView1.Nodes(0).Nodes.Count & " programs")
             End Sub)
         Assert.Empty(Messages)
-        Assert.Equal({"DIA1 20.200 0.200 0.150", "2 programs"}, rows)
+        Assert.Equal({"Inspections : 2", "DIA1 20.200 0.200 0.150", "2 programs"}, rows)
     End Sub
 End Class

@@ -29,10 +29,11 @@ Public Class LoaderModulesTests
 
     <Fact>
     Public Sub QdsToDfq()
-        Dim dfq As String() = Convert("/QDS->DFQ", "r.txt", "A=BRACKET|D='SN7'|$ELE (NAM =CIR1,TYP=EVA, FLD = ($S,$A))|'D              ',     10.0000,      0.0500,     -0.0500,     10.0120,' '|$END").Single
+        Dim dfq As String() = Convert("/QDS->DFQ", "r.txt", "A=BRACKET|D='SN7'|$ELE (NAM =CIR1,TYP=EVA, FLD = ($S,$A))|'D              ',     10.0000,      0.0500,     -0.0500,     10.0120,' '|'X              ',      5.0000,      0.1000,     -0.1000,      4.9500,' '|$END").Single
         Assert.Contains("K1001 BRACKET", dfq)
         Assert.Contains("K0014/0 SN7", dfq)
-        Assert.Contains("K2001/1 CIR1", dfq)
+        Assert.Contains("K2001/1 CIR1-D", dfq)
+        Assert.Contains("K2001/2 CIR1-X", dfq)
         Assert.Contains("K2113/1 0.050", dfq)
         Assert.Contains("K0001/1 10.0120000000", dfq)
     End Sub
@@ -87,6 +88,7 @@ Public Class LoaderModulesTests
         Assert.Contains("K1342 GEAR-3", dfqs(1))
         Assert.Contains("K0014/0 S101", dfqs(1))
         Assert.Contains("K2113/1 0.008", dfqs(1))
+        Assert.Contains("K2110/1 -0.008", dfqs(1))
         Assert.Contains("K0001/1 -0.0020000000", dfqs(1))
     End Sub
 
