@@ -1,4 +1,3 @@
-Imports System.Globalization
 Imports System.Xml.Serialization
 Imports OfficeOpenXml
 
@@ -42,15 +41,15 @@ Partial Public Class clsInspections
         DimNames(DimCount) = Name
         DimAxes(DimCount) = Axis
         DimDescrs(DimCount) = Descr
-        DimNoms(DimCount) = Nom.ToString(CultureInfo.InvariantCulture)
-        DimUTs(DimCount) = UT.ToString(CultureInfo.InvariantCulture)
-        DimBonuses(DimCount) = Bonus.ToString(CultureInfo.InvariantCulture)
-        DimLTs(DimCount) = LT.ToString(CultureInfo.InvariantCulture)
-        DimMeas(DimCount) = Meas.ToString(CultureInfo.InvariantCulture)
+        DimNoms(DimCount) = Replace(Nom, decimalSeparator, ".")
+        DimUTs(DimCount) = Replace(UT, decimalSeparator, ".")
+        DimBonuses(DimCount) = Replace(Bonus, decimalSeparator, ".")
+        DimLTs(DimCount) = Replace(LT, decimalSeparator, ".")
+        DimMeas(DimCount) = Replace(Meas, decimalSeparator, ".")
         DimPCDCmdType(DimCount) = CmdType
         DimFCFType(DimCount) = FCFType
         DimCriticity(DimCount) = Criticity
-        DimComments(DimCount) = If(Comment, "")
+        DimComments(DimCount) = Comment & ""
         DimRepMode(DimCount) = RepMode
         DimTPNodes(DimCount) = TPNode
         DimTPNodeRefs(DimCount) = TPNodeRef
@@ -62,7 +61,8 @@ Partial Public Class clsInspections
     ''' </summary>
     Private Function AssignCriticity() As String
         iSelUsed += 1
-        If iSelSca Is Nothing OrElse iSelUsed < 1 OrElse iSelUsed > iSelSca.Length Then Return "0"
+        If iSelSca Is Nothing Then Return "0"
+        If iSelUsed < 1 Or iSelUsed > iSelSca.Length Then Return "0"
         Return iSelSca(iSelUsed - 1)
     End Function
 
@@ -71,7 +71,7 @@ Partial Public Class clsInspections
     ''' </summary>
     Private Function SeparateStrings(Text As String) As String()
         iSelUsed = 0
-        Return If(Text, "").Split(New Char() {","c, ";"c, " "c, vbTab}, StringSplitOptions.RemoveEmptyEntries)
+        Return (Text & "").Split(New Char() {","c, ";"c, " "c, vbTab}, StringSplitOptions.RemoveEmptyEntries)
     End Function
 
     ''' <summary>
@@ -93,7 +93,7 @@ Partial Public Class clsInspections
     End Function
 
     Private Function IsCommentValid(Text As String) As Boolean
-        Return Trim(If(Text, "")) <> ""
+        Return Trim(Text) <> ""
     End Function
 
     Private Sub WriteLog(FileName As String, Text As String, NewFile As Boolean)
@@ -112,21 +112,21 @@ Partial Public Class clsInspections
     ''' with "." as separator; any other text is returned as it is.
     ''' </summary>
     Private Function CalypsoDMS(Text As String) As String
-        If Text Is Nothing OrElse Not Text.Contains("°") Then Return Text
+        If InStr(Text, "°") = 0 Then Return Text
         Dim parts As String() = Text.Trim.Split(New Char() {"°"c, "'"c, """"c}, StringSplitOptions.RemoveEmptyEntries)
         Dim value As Double = 0
         For p As Integer = 0 To Math.Min(parts.Length, 3) - 1
             value += Math.Abs(String2Double(parts(p).Trim)) / 60 ^ p
         Next
         If Text.Trim.StartsWith("-") Then value = -value
-        Return value.ToString(CultureInfo.InvariantCulture)
+        Return Replace(value, decimalSeparator, ".")
     End Function
 
     ''' <summary>
     ''' DFQ K2009 (measured quantity) for an axis: 200 for an angle, 100 for any length.
     ''' </summary>
     Private Function CalypsoK2009(Axis As String) As Integer
-        Select Case UCase(Trim(If(Axis, "")))
+        Select Case UCase(Trim(Axis))
             Case "A", "ANG", "ANGLE", "PA", "PB", "PC"
                 Return 200
             Case Else
