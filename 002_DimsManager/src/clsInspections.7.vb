@@ -1,5 +1,4 @@
 Imports System.IO
-Imports System.Globalization
 Imports OfficeOpenXml
 
 Partial Public Class clsInspections
@@ -115,7 +114,7 @@ Partial Public Class clsInspections
         Next
         For Each Insp As clsInspection In InspectionsOf(InspIndex)
             For Each Dim1 As clsDimension In Insp.Dimensions
-                If Dim1.Axis IsNot Nothing AndAlso axes.ContainsKey(Dim1.Axis) Then Dim1.Axis = axes(Dim1.Axis)
+                If Dim1.Axis IsNot Nothing Then If axes.ContainsKey(Dim1.Axis) Then Dim1.Axis = axes(Dim1.Axis)
             Next
         Next
         Return True
@@ -129,8 +128,8 @@ Partial Public Class clsInspections
     ''' </summary>
     Public Function LoadFLR(ByVal InspID As String, ByVal FileName As String, ByVal Legend As String, ByVal LegendQDAS As String) As Boolean
         If Not My.Computer.FileSystem.FileExists(FileName) Then Return False
-        Dim Names As String() = If(Legend, "").Split("|")
-        Dim KFields As String() = If(LegendQDAS, "").Split("|")
+        Dim Names As String() = Split(Legend, "|")
+        Dim KFields As String() = Split(LegendQDAS, "|")
         Dim Insp As clsInspection = Nothing
         Dim InDims As Boolean = False
         Dim Text1 As String = ""
@@ -158,11 +157,13 @@ Partial Public Class clsInspections
                         Tf.Name = "Time"
                     Case 23
                         Tf.Name = "Timestamp"
-                        Dim dt As Date
-                        If Date.TryParseExact(Tf.Value, New String() {"yyyy/MM/dd HH:mm:ss", "dd-MM-yyyy HH:mm:ss"}, CultureInfo.InvariantCulture, DateTimeStyles.None, dt) OrElse Date.TryParse(Tf.Value, dt) Then Insp.InspDate = dt
+                        Dim dt As Date, v As String = Tf.Value
+                        If v Like "##-##-#### ##:##:##" Then v = Mid(v, 7, 4) & Mid(v, 3, 4) & Left(v, 2) & Mid(v, 11)
+                        If Not Date.TryParse(v, dt) Then v = Tf.Value
+                        If Date.TryParse(v, dt) Then Insp.InspDate = dt
                     Case Else
                         Tf.Name = "C" & n
-                        If n <= Names.Length AndAlso Names(n - 1) <> "" Then Tf.Name = Names(n - 1)
+                        If n <= Names.Length Then If Names(n - 1) <> "" Then Tf.Name = Names(n - 1)
                         If n <= KFields.Length Then Tf.KField = KFields(n - 1)
                 End Select
                 Insp.TraceFields.Add(Tf)
@@ -211,7 +212,7 @@ Partial Public Class clsInspections
     ''' </summary>
     Public Function LoadInspectionFromTXT(ByVal FileName As String, ByVal InspID As String, ByVal Decimals As Integer, ByVal Criteria As String, ByVal TolUsage As Double) As Boolean
         If Not My.Computer.FileSystem.FileExists(FileName) Then Return False
-        Dim Crit As String() = If(Criteria, "").Split(New Char() {","c, ";"c, " "c}, StringSplitOptions.RemoveEmptyEntries)
+        Dim Crit As String() = (Criteria & "").Split(New Char() {","c, ";"c, " "c}, StringSplitOptions.RemoveEmptyEntries)
 
         Dim Insp As clsInspection = NewLoaderInspection(InspID)
 
@@ -249,7 +250,7 @@ Partial Public Class clsInspections
                 Dim1.K2009 = CalypsoK2009(Dim1.Axis)
                 Dim1.IsAngle = Dim1.K2009 = 200
                 If Crit.Length > 0 Or TolUsage > 0 Then
-                    If Not ((Crit.Length > 0 And Crit.Contains(f(10).Trim)) Or (TolUsage > 0 And Math.Abs(ToleranceUsage(Dim1)) > TolUsage)) Then Continue For
+                    If Not (Array.IndexOf(Crit, f(10).Trim) >= 0 Or (TolUsage > 0 And Math.Abs(ToleranceUsage(Dim1)) > TolUsage)) Then Continue For
                 End If
                 Insp.Dimensions.Add(Dim1)
             End If
@@ -267,7 +268,7 @@ Partial Public Class clsInspections
     ''' </summary>
     Public Sub MergeInspections(ByVal KeyTF As String)
         Dim Firsts As New Dictionary(Of String, clsInspection)
-        For Each Insp As clsInspection In mInspections.ToList
+        For Each Insp As clsInspection In mInspections.ToArray
             Dim key As String = ""
             If IsNumeric(KeyTF) Then
                 If CInt(KeyTF) >= 1 And CInt(KeyTF) <= Insp.TraceFields.Count Then key = Insp.TraceFields(CInt(KeyTF) - 1).Value
@@ -298,7 +299,9 @@ Partial Public Class clsInspections
     Public Sub FileterOnToleranceUsage(ByVal FromInsp As Integer, ByVal ToInsp As Integer, ByVal UpperUsage As Double, ByVal LowerUsage As Double, ByVal FilterOOT As Boolean)
         For i As Integer = Math.Max(FromInsp, 1) To Math.Min(ToInsp, mInspections.Count)
             Dim Insp As clsInspection = mInspections(i - 1)
-            Insp.Dimensions.RemoveAll(Function(d) (d.TolUsage < UpperUsage And d.TolUsage > LowerUsage) Or (FilterOOT And d.OOT <> 0))
+            For Each d In Insp.Dimensions.ToArray
+                If (d.TolUsage < UpperUsage And d.TolUsage > LowerUsage) Or (FilterOOT And d.OOT <> 0) Then Insp.Dimensions.Remove(d)
+            Next
         Next
     End Sub
 
@@ -309,9 +312,11 @@ Partial Public Class clsInspections
     Public Sub ReorderOOTOnTop(ByVal FromInsp As Integer, ByVal ToInsp As Integer)
         For i As Integer = Math.Max(FromInsp, 1) To Math.Min(ToInsp, mInspections.Count)
             Dim Insp As clsInspection = mInspections(i - 1)
-            Dim Ordered As New List(Of clsDimension)
-            Ordered.AddRange(Insp.Dimensions.Where(Function(d) d.OOT <> 0))
-            Ordered.AddRange(Insp.Dimensions.Where(Function(d) d.OOT = 0))
+            Dim Ordered, InTol As New List(Of clsDimension)
+            For Each d In Insp.Dimensions
+                If d.OOT <> 0 Then Ordered.Add(d) Else InTol.Add(d)
+            Next
+            Ordered.AddRange(InTol)
             Insp.Dimensions = Ordered
         Next
     End Sub
@@ -348,7 +353,8 @@ Partial Public Class clsInspections
                 Else
                     c = ws.Cells(ws.Cells(Cell).Start.Row + k, ws.Cells(Cell).Start.Column)
                 End If
-                If c.Value Is Nothing OrElse c.Value.ToString = "" Then Exit For
+                If c.Value Is Nothing Then Exit For
+                If c.Value.ToString = "" Then Exit For
             Next
         End If
         If TypeOf Value Is Double Then
