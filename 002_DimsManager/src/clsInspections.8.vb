@@ -73,7 +73,7 @@ Partial Public Class clsInspections
         If HdrLines <> "" Then
             For h As Integer = 0 To HdrLines_Vec.Length - 1
                 Try
-                    myInsp.TraceFields.Add(NewLoaderTF(HdrTFNames_Vec(h), HdrKFields_Vec(h), Lines(CInt(HdrLines_Vec(h)) - 1).Split(vbTab).Last.Trim))
+                    myInsp.TraceFields.Add(NewLoaderTF(HdrTFNames_Vec(h), HdrKFields_Vec(h), Mid(Lines(CInt(HdrLines_Vec(h)) - 1), InStrRev(Lines(CInt(HdrLines_Vec(h)) - 1), vbTab) + 1).Trim))
                 Catch ex As Exception
 
                 End Try
@@ -82,7 +82,7 @@ Partial Public Class clsInspections
 
         Dim DateSTR As DateTime = Now
         Try
-            If HdrDateTime <> "" Then DateSTR = DateTime.Parse(Lines(CInt(HdrDateTime) - 1).Split(vbTab).Last.Trim, Globalization.CultureInfo.InvariantCulture)
+            If HdrDateTime <> "" Then DateSTR = DateTime.Parse(Mid(Lines(CInt(HdrDateTime) - 1), InStrRev(Lines(CInt(HdrDateTime) - 1), vbTab) + 1).Trim)
         Catch ex As Exception
             DateSTR = Now
         End Try
@@ -210,10 +210,12 @@ Partial Public Class clsInspections
         AddLoaderDateFields(myInsp, Now)
 
         Dim Lines As String() = ReadLoaderLines(FileName)
-        Dim Sep As String = If(Lines(0).Contains(";"), ";", ",")
+        Dim Sep As String = ","
+        If Lines(0).Contains(";") Then Sep = ";"
         For l As Integer = 1 To Lines.Length - 1
             Dim f As String() = Lines(l).Split(Sep)
-            If f.Length >= 2 AndAlso IsNumeric(f(1)) Then
+            If f.Length < 2 Then Continue For
+            If IsNumeric(f(1)) Then
                 Dim myDim As clsDimension = NewLoaderDim(f(0).Trim, "", "0", "0", "0", f(1), "")
                 myDim.IsUTUsed = False
                 myDim.IsLTUsed = False
@@ -262,7 +264,7 @@ Partial Public Class clsInspections
         Dim Legend_Vec As String() = Legend.Split("|")
         Dim LegendQDAS_Vec As String() = LegendQDAS.Split("|")
         Dim Refs As New Dictionary(Of String, String())
-        If RefFile <> "" AndAlso My.Computer.FileSystem.FileExists(RefFile) Then
+        If My.Computer.FileSystem.FileExists(RefFile) Then
             For Each line As String In ReadLoaderLines(RefFile)
                 Dim r As String() = line.Split(";")
                 If r.Length >= 4 Then Refs(r(0).Trim) = r
@@ -270,7 +272,8 @@ Partial Public Class clsInspections
         End If
 
         Dim Lines As String() = ReadLoaderLines(FileName)
-        Dim Sep As String = If(Lines(0).Contains(";"), ";", ",")
+        Dim Sep As String = ","
+        If Lines(0).Contains(";") Then Sep = ";"
         Dim Heads As String() = Lines(0).Split(Sep)
         Dim n As Integer = 0
         For l As Integer = 1 To Lines.Length - 1
@@ -284,7 +287,7 @@ Partial Public Class clsInspections
                 If Legend_Vec(c) <> "" Then
                     myInsp.TraceFields.Add(NewLoaderTF(Legend_Vec(c), LegendQDAS_Vec(c), f(c).Trim))
                     Dim d As DateTime
-                    If Legend_Vec(c).ToUpper.Contains("DATE") AndAlso DateTime.TryParse(f(c).Trim, Globalization.CultureInfo.InvariantCulture, Globalization.DateTimeStyles.None, d) Then DateSTR = d
+                    If Legend_Vec(c).ToUpper.Contains("DATE") And DateTime.TryParse(f(c).Trim, d) Then DateSTR = d
                 End If
             Next
             AddLoaderDateFields(myInsp, DateSTR)
@@ -372,8 +375,8 @@ Partial Public Class clsInspections
     ''' </summary>
     Private Sub AddLoaderSemicolonDim(ByVal myInsp As clsInspection, ByVal line As String)
         Dim f As String() = line.Split(";")
-        If f.Length >= 6 AndAlso IsNumeric(f(5)) Then
-            myInsp.Dimensions.Add(NewLoaderDim(f(0).Trim, f(1).Trim, f(2), f(3), f(4), f(5), ""))
+        If f.Length >= 6 Then
+            If IsNumeric(f(5)) Then myInsp.Dimensions.Add(NewLoaderDim(f(0).Trim, f(1).Trim, f(2), f(3), f(4), f(5), ""))
         End If
     End Sub
 
