@@ -22,6 +22,3 @@ void *FindWindow(const void *lpClassName, const void *lpWindowName)
     snprintf(marker, sizeof marker, "%s/PCDLRN.active", dirname(lib));
     return access(marker, F_OK) == 0 ? (void *)1 : 0;
 }
-
-void *FindWindowA(const void *c, const void *w) { return FindWindow(c, w); }
-void *FindWindowW(const void *c, const void *w) { return FindWindow(c, w); }
