@@ -33,7 +33,7 @@ Public Class LoadersTests
         Assert.Contains("K1001 BRACKET", out)
         Assert.Contains("K1041 DRW-9", out)
         Assert.Contains("K0014/0 SN7", out)
-        Assert.Contains("K2001/1 CIR1", out)
+        Assert.Contains("K2001/1 CIR1-D", out)
         Assert.Contains("K2101/1 10.000", out)
         Assert.Contains("K2112/1 -0.050", out)
         Assert.Contains("K0001/1 10.0120000000", out)

@@ -32,7 +32,7 @@ Public Class LoaderModulesTests
         Dim dfq As String() = Convert("/QDS->DFQ", "r.txt", "A=BRACKET|D='SN7'|$ELE (NAM =CIR1,TYP=EVA, FLD = ($S,$A))|'D              ',     10.0000,      0.0500,     -0.0500,     10.0120,' '|$END").Single
         Assert.Contains("K1001 BRACKET", dfq)
         Assert.Contains("K0014/0 SN7", dfq)
-        Assert.Contains("K2001/1 CIR1", dfq)
+        Assert.Contains("K2001/1 CIR1-D", dfq)
         Assert.Contains("K2113/1 0.050", dfq)
         Assert.Contains("K0001/1 10.0120000000", dfq)
     End Sub
