@@ -44,11 +44,8 @@ Public Class MonitorTests
         Directory.CreateDirectory(src)
         File.WriteAllText(Path.Combine(src, "a.txt"), "x")
         SetSettings(work, src, "*.txt", Path.Combine(work, "missing"), "-c true", 1)
-        Dim boxes As Integer = 0
 
-        Using closer = OnModal(Sub(f)
-                                   If f.GetType().Name.Contains("MessageBox") Then boxes += 1 : f.Close()
-                               End Sub)
+        Using closer = MessageBoxCloser()
             Using form As New frmMain
                 form.timer1.Start()
                 Tick(form)
@@ -57,7 +54,7 @@ Public Class MonitorTests
             End Using
         End Using
 
-        Assert.Equal(1, boxes)
+        Assert.Equal(1, MessageBoxes)
         Assert.True(File.Exists(Path.Combine(src, "a.txt")))
         Dim saved As New clsSettingsManager
         saved.LoadSettings(Path.Combine(work, "SettingsFileMonitor.xml"))
@@ -75,10 +72,10 @@ Public Class MonitorTests
         AppSettings.AddSetting("IsListening", "N")
         Dim file = Path.Combine(Path.GetDirectoryName(GetType(frmMain).Assembly.Location), "SettingsFileMonitor.xml")
 
-        Using closer = OnModal(Sub(f)
-                                   Dim d = TryCast(f, dlgPWD)
-                                   If d IsNot Nothing Then d.TextBox1.Text = "PASSWORD_2" : d.OK_Button.PerformClick()
-                               End Sub)
+        Using closer = MessageBoxCloser(Sub(f)
+                                            Dim d = TryCast(f, dlgPWD)
+                                            If d IsNot Nothing Then d.TextBox1.Text = "PASSWORD_2" : d.OK_Button.PerformClick()
+                                        End Sub)
             Using form As New frmMain
                 form.Show()
                 form.txtFolderSource.Text = Path.Combine(work, "in")

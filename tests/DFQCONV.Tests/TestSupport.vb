@@ -47,15 +47,24 @@ Public Module TestSupport
         GetType(frmMain).GetMethod("Timer1_Tick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(form, {form.timer1, EventArgs.Empty})
     End Sub
 
+    Public MessageBoxes As Integer
+
     ''' <summary>
-    ''' Starts a WinForms timer that hands every form that opens (a modal box) to the given action;
-    ''' dispose it when done.
+    ''' Starts a WinForms timer that closes each message box that opens, counting them in
+    ''' MessageBoxes (set to 0 first), and hands any other modal form to onModal; dispose it when
+    ''' done.
     ''' </summary>
-    Public Function OnModal(action As Action(Of Form)) As Timer
+    Public Function MessageBoxCloser(Optional onModal As Action(Of Form) = Nothing) As Timer
+        MessageBoxes = 0
         Dim t As New Timer With {.Interval = 200}
         AddHandler t.Tick, Sub()
                                For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
-                                   If f.Modal Then action(f)
+                                   If f.GetType().Name.Contains("MessageBox") Then
+                                       MessageBoxes += 1
+                                       f.Close()
+                                   ElseIf f.Modal AndAlso onModal IsNot Nothing Then
+                                       onModal(f)
+                                   End If
                                Next
                            End Sub
         t.Start()

@@ -61,22 +61,11 @@ Public Class LoadersTests
     <Fact>
     Public Sub LoadMetrolog_MissingFile_IsReportedAndGivesFalse()
         NewWorkFolder()
-        Dim shown As Boolean = False
-        Dim t As New Windows.Forms.Timer With {.Interval = 200}
-        AddHandler t.Tick, Sub()
-                               For Each f As Windows.Forms.Form In Windows.Forms.Application.OpenForms
-                                   If f.GetType.Name.Contains("MessageBox") Then
-                                       shown = True
-                                       f.Close()
-                                       Exit For
-                                   End If
-                               Next
-                           End Sub
-        t.Start()
         Dim dims As New clsInspections
-        Assert.False(dims.LoadMetrolog("1", "none.txt", "", "", "", "", "2|3|5|6|7|4|8", "", "", "", "1"))
-        t.Stop()
-        Assert.True(shown)
+        Using MessageBoxCloser()
+            Assert.False(dims.LoadMetrolog("1", "none.txt", "", "", "", "", "2|3|5|6|7|4|8", "", "", "", "1"))
+        End Using
+        Assert.Equal({"File none.txt does not exists!"}, Messages)
         Assert.Single(dims.Inspections)
     End Sub
 

@@ -11,24 +11,16 @@ Public Class ExportModesTests
         OutDir = Prepare(Exchange, "LoadLastDimensions", "True")
         WriteInspectionsXml(Exchange)
         Dim seen As New List(Of Form)
-        Dim t As New Timer With {.Interval = 200}
-        AddHandler t.Tick,
-            Sub()
-                For Each f As Form In Application.OpenForms.Cast(Of Form).ToList
-                    If f.GetType.Name.Contains("MessageBox") Then
-                        Messages.Add(MessageText(f))
-                        f.Close()
-                    ElseIf Not TypeOf f Is frmMain AndAlso f.Visible AndAlso Not seen.Contains(f) Then
-                        seen.Add(f)
-                        onDialog(f)
-                    End If
-                Next
-            End Sub
-        t.Start()
         Try
-            RunMain({}, onMain)
+            Using MessageBoxCloser(Sub(f)
+                                       If Not TypeOf f Is frmMain AndAlso f.Visible AndAlso Not seen.Contains(f) Then
+                                           seen.Add(f)
+                                           onDialog(f)
+                                       End If
+                                   End Sub)
+                RunMain({}, onMain)
+            End Using
         Finally
-            t.Dispose()
             For Each f As Form In Application.OpenForms.Cast(Of Form).ToList
                 f.Close()
             Next

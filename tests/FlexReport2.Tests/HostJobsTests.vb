@@ -58,26 +58,6 @@ Public Class HostJobsTests
         Next
     End Sub
 
-    ''' <summary>Runs work while a timer closes the message boxes it shows and keeps their texts.</summary>
-    Private Shared Sub ClosingMessages(ByVal work As Action)
-        Dim t As New Timer With {.Interval = 200}
-        AddHandler t.Tick,
-            Sub()
-                For Each f As Form In Application.OpenForms.Cast(Of Form).ToList
-                    If f.GetType.Name.Contains("MessageBox") Then
-                        Messages.Add(MessageText(f))
-                        f.Close()
-                    End If
-                Next
-            End Sub
-        t.Start()
-        Try
-            work()
-        Finally
-            t.Dispose()
-        End Try
-    End Sub
-
     Public Sub Dispose() Implements IDisposable.Dispose
         File.Delete(Active)
     End Sub
@@ -129,11 +109,9 @@ Public Class HostJobsTests
     Public Sub CreateCommandButtonAddsItsCommandToTheActivePartProgram()
         Dim outDir As String = Prepare(Exchange)
         Dim prg As String = Open(outDir, Program)
-        Using f As New frmSQL
-            ClosingMessages(Sub()
-                                f.Show()
-                                f.butPCDMIS.PerformClick()
-                            End Sub)
+        Using f As New frmSQL, closer As Timer = MessageBoxCloser()
+            f.Show()
+            f.butPCDMIS.PerformClick()
         End Using
         Assert.Equal({myLang.GetV("G36")}, Messages)
         Dim lines As String() = File.ReadAllLines(prg)
@@ -155,19 +133,16 @@ Public Class HostJobsTests
         Dim rows As New List(Of String)
         RunMain({},
             Sub(m)
-                Dim t As New Timer With {.Interval = 300}
-                AddHandler t.Tick,
-                    Sub()
-                        For Each b As frmI_PCDBatch In Application.OpenForms.OfType(Of frmI_PCDBatch).Where(Function(f) f.Visible AndAlso f.Button2.Enabled).ToList
-                            b.DataSet1.Tables(0).Rows.Add("A.PRG", outDir)
-                            b.DataSet1.Tables(0).Rows.Add("B.PRG", outDir)
-                            b.Button2.PerformClick()
-                        Next
-                    End Sub
-                t.Start()
-                m.lstModulesImport.SelectedIndex = ImportModes.PCDBatch
-                m.ButImportRun.PerformClick()
-                t.Dispose()
+                Using MessageBoxCloser(Sub(f)
+                                           Dim b As frmI_PCDBatch = TryCast(f, frmI_PCDBatch)
+                                           If b Is Nothing OrElse Not b.Visible OrElse Not b.Button2.Enabled Then Exit Sub
+                                           b.DataSet1.Tables(0).Rows.Add("A.PRG", outDir)
+                                           b.DataSet1.Tables(0).Rows.Add("B.PRG", outDir)
+                                           b.Button2.PerformClick()
+                                       End Sub)
+                    m.lstModulesImport.SelectedIndex = ImportModes.PCDBatch
+                    m.ButImportRun.PerformClick()
+                End Using
                 m.TreeView1.SelectedNode = m.TreeView1.Nodes(0).Nodes(1)
                 For Each r As DataGridViewRow In m.DataGridView2.Rows
                     rows.Add(r.Cells("Nome").Value & " " & r.Cells("Misurato").Value & " " & r.Cells("Deviazione").Value & " " & r.Cells("OOT").Value)

@@ -150,17 +150,14 @@ Public Class LoaderModulesTests
         File.WriteAllText(src, "POS_X;X;100;0.05;-0.05;100.02" & vbCrLf & "POS_Y;Y;50;0.05;-0.05;49.97")
         Dim names As New List(Of String)
         RunMain({}, Sub(f)
-                        Dim t As New Timer With {.Interval = 300}
-                        AddHandler t.Tick, Sub()
-                                               For Each d As frmI_CNCSiemens In Application.OpenForms.OfType(Of frmI_CNCSiemens).ToList
-                                                   t.Stop()
-                                                   d.comboFN.Text = src
-                                                   d.OK_Button.PerformClick()
-                                               Next
-                                           End Sub
-                        t.Start()
-                        f.ImportData(ImportModes.CNCSiemens)
-                        t.Dispose()
+                        Using MessageBoxCloser(Sub(d)
+                                                   If TypeOf d Is frmI_CNCSiemens AndAlso d.Visible Then
+                                                       CType(d, frmI_CNCSiemens).comboFN.Text = src
+                                                       CType(d, frmI_CNCSiemens).OK_Button.PerformClick()
+                                                   End If
+                                               End Sub)
+                            f.ImportData(ImportModes.CNCSiemens)
+                        End Using
                         For Each r As DataGridViewRow In f.DataGridView2.Rows
                             For Each c As DataGridViewCell In r.Cells
                                 names.Add(CStr(c.FormattedValue))

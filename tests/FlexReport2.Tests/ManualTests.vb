@@ -27,21 +27,14 @@ Public Class ManualTests
     ''' the close dialog and message boxes, and gives the plan form, once shown, to the scenario.
     ''' </summary>
     Private Sub Run(ByVal args() As String, ByVal scenario As Action(Of frmDFQInspectionPlan), Optional ByVal onMain As Action(Of frmMain) = Nothing)
-        Dim t As New Timer With {.Interval = 200}
-        AddHandler t.Tick,
-            Sub()
-                For Each f As Form In Application.OpenForms.Cast(Of Form).ToList
-                    If f.GetType.Name.Contains("MessageBox") Then
-                        Messages.Add(MessageText(f))
-                        f.Close()
-                    ElseIf TypeOf f Is frmDFQNewTask AndAlso f.Visible Then
-                        CType(f, frmDFQNewTask).txtOrder.Text = "ORD7"
-                        CType(f, frmDFQNewTask).OK_Button.PerformClick()
-                    ElseIf TypeOf f Is frmDFQClose AndAlso f.Visible Then
-                        CType(f, frmDFQClose).Button1.PerformClick()
-                    End If
-                Next
-            End Sub
+        Dim t As Timer = MessageBoxCloser(Sub(f)
+                                              If TypeOf f Is frmDFQNewTask AndAlso f.Visible Then
+                                                  CType(f, frmDFQNewTask).txtOrder.Text = "ORD7"
+                                                  CType(f, frmDFQNewTask).OK_Button.PerformClick()
+                                              ElseIf TypeOf f Is frmDFQClose AndAlso f.Visible Then
+                                                  CType(f, frmDFQClose).Button1.PerformClick()
+                                              End If
+                                          End Sub)
         ' a Timer does not tick again while its Tick runs: the scenario has its own
         Dim s As New Timer With {.Interval = 300}
         AddHandler s.Tick,
@@ -61,11 +54,9 @@ Public Class ManualTests
                 p.Close()
             End Sub
         s.Start()
-        t.Start()
         Try
             RunMain(args, onMain)
         Finally
-            t.Stop()
             t.Dispose()
             s.Stop()
             s.Dispose()

@@ -45,29 +45,40 @@ Public Module TestSupport
 
     ''' <summary>Calls modMain.main(args); the main window, when it opens, goes to onMain.</summary>
     Public Sub RunMain(ByVal args() As String, Optional ByVal onMain As Action(Of frmMain) = Nothing)
-        Dim t As New Timer With {.Interval = 300}
+        Dim t As Timer = Nothing
+        t = MessageBoxCloser(Sub(f)
+                                 If TypeOf f Is frmMain AndAlso f.Visible Then
+                                     t.Stop()
+                                     If onMain IsNot Nothing Then onMain(CType(f, frmMain))
+                                     f.Close()
+                                     t.Start()
+                                 End If
+                             End Sub)
+        Try
+            modMain.main(args)
+        Finally
+            t.Dispose()
+        End Try
+    End Sub
+
+    ''' <summary>Starts a timer that closes each message box that shows, keeping its text in
+    ''' Messages, and hands every other open form to onForm; dispose it when done.</summary>
+    Public Function MessageBoxCloser(Optional ByVal onForm As Action(Of Form) = Nothing) As Timer
+        Dim t As New Timer With {.Interval = 200}
         AddHandler t.Tick,
             Sub()
                 For Each f As Form In Application.OpenForms.Cast(Of Form).ToList
                     If f.GetType.Name.Contains("MessageBox") Then
                         Messages.Add(MessageText(f))
                         f.Close()
-                    ElseIf TypeOf f Is frmMain AndAlso f.Visible Then
-                        t.Stop()
-                        If onMain IsNot Nothing Then onMain(CType(f, frmMain))
-                        f.Close()
-                        t.Start()
+                    ElseIf onForm IsNot Nothing Then
+                        onForm(f)
                     End If
                 Next
             End Sub
         t.Start()
-        Try
-            modMain.main(args)
-        Finally
-            t.Stop()
-            t.Dispose()
-        End Try
-    End Sub
+        Return t
+    End Function
 
     Public Function MessageText(ByVal f As Form) As String
         For Each fi As FieldInfo In f.GetType.GetFields(BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public)

@@ -64,21 +64,12 @@ Public Class WebApiSqlTests
         WriteInspectionsXml(Exchange)
         File.Delete("Out.json")
         RunMain({}, Sub(f)
-                        Dim t As New Timer With {.Interval = 300}
-                        AddHandler t.Tick,
-                            Sub()
-                                For Each g As Form In Application.OpenForms.Cast(Of Form).ToList
-                                    If TypeOf g Is frmE_WebAPI Then CType(g, frmE_WebAPI).OK_Button.PerformClick()
-                                    If g.GetType.Name.Contains("MessageBox") Then
-                                        Messages.Add(MessageText(g))
-                                        g.Close()
-                                    End If
-                                Next
-                            End Sub
-                        t.Start()
-                        f.lstModulesExport.SelectedIndex = ExportModes.WebAPI
-                        f.butExportRun.PerformClick()
-                        t.Dispose()
+                        Using MessageBoxCloser(Sub(g)
+                                                   If TypeOf g Is frmE_WebAPI Then CType(g, frmE_WebAPI).OK_Button.PerformClick()
+                                               End Sub)
+                            f.lstModulesExport.SelectedIndex = ExportModes.WebAPI
+                            f.butExportRun.PerformClick()
+                        End Using
                     End Sub)
         srv.Finish()
         Assert.Equal({"Error sending report via Web API : Request failes. Receievd HTTP Created"}, Messages.ToArray)

@@ -40,21 +40,6 @@ Public Class FrmMainTests
         Return flr
     End Function
 
-    ''' <summary>
-    ''' A message box would block the test: this timer closes it, and the test fails on what
-    ''' follows.
-    ''' </summary>
-    Private Shared Function MessageBoxCloser() As Timer
-        Dim closer As New Timer With {.Interval = 500}
-        AddHandler closer.Tick, Sub()
-                                    For Each f As Form In Application.OpenForms.Cast(Of Form).ToArray
-                                        If f.GetType.Name.Contains("MessageBox") Then f.Close()
-                                    Next
-                                End Sub
-        closer.Start()
-        Return closer
-    End Function
-
     Private Shared Function PrivateInt(frm As frmMain, name As String) As Integer
         Return CInt(GetType(frmMain).GetField(name, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(frm))
     End Function
