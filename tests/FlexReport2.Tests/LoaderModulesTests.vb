@@ -40,13 +40,14 @@ Public Class LoaderModulesTests
     <Fact>
     Public Sub MetrologToDfq()
         Dim t As String = vbTab
-        Dim dfq As String() = Convert("/MTR->DFQ", "m.txt", "Part" & t & "SHAFT|Nr" & t & "Name|1" & t & "DIA1" & t & "D" & t & "20.01" & t & "20" & t & "0.02" & t & "-0.01" & t & "R1",
-                                      "MetrologHdrLines", "1", "MetrologHdrTFNames", "Part", "MetrologHdrKFields", "K1001").Single
+        Dim dfq As String() = Convert("/MTR->DFQ", "m.txt", "Part" & t & "SHAFT|Date" & t & "2026-03-04 10:20:30|Nr" & t & "Name|1" & t & "DIA1" & t & "D" & t & "20.01" & t & "20" & t & "0.02" & t & "-0.01" & t & "R1",
+                                      "MetrologHdrLines", "1", "MetrologHdrTFNames", "Part", "MetrologHdrKFields", "K1001", "MetrologHdrDateTime", "2").Single
         Assert.Contains("K1001 SHAFT", dfq)
         Assert.Contains("K2001/1 DIA1", dfq)
         Assert.Contains("K2002/1 R1", dfq)
         Assert.Contains("K2112/1 -0.010", dfq)
         Assert.Contains("K0001/1 20.0100000000", dfq)
+        Assert.Contains("K0004/1 04.03.2026/10:20:30", dfq)
     End Sub
 
     <Fact>
@@ -81,13 +82,16 @@ Public Class LoaderModulesTests
     <Fact>
     Public Sub KlingelnbergToDfqWithItsReferenceFile()
         WriteFixedPath("C:\Hexagon\Flexreport2\Klingelnberg_ref.txt", "fHa left;0;0.008;-0.008")
-        Dim dfqs As String()() = Convert("/Klingelnberg->DFQ", "k.csv", "Test #;GMS Machine;Shop order #;Customer;Part #;Serial #;Inspector;Date Time;fHa left|" &
-                                         "1;P40;SO-1;ACME;GEAR-3;S100;JD;2026-03-04 10:20:30;0.004|2;P40;SO-1;ACME;GEAR-3;S101;JD;2026-03-04 11:00:00;-0.002")
+        Dim dfqs As String()() = Convert("/Klingelnberg->DFQ", "k.csv", "Test #;GMS Machine;Shop order #;Customer;Part #;Serial #;Inspector;Date Time;fHa left;Fr|" &
+                                         "1;P40;SO-1;ACME;GEAR-3;S100;JD;2026-03-04 10:20:30;0.004;0.011|2;P40;SO-1;ACME;GEAR-3;S101;JD;2026-03-04 11:00:00;-0.002;0.009")
         Assert.Equal(2, dfqs.Length)
         Assert.Contains("K1342 GEAR-3", dfqs(1))
         Assert.Contains("K0014/0 S101", dfqs(1))
         Assert.Contains("K2113/1 0.008", dfqs(1))
         Assert.Contains("K0001/1 -0.0020000000", dfqs(1))
+        Assert.Contains("K0004/1 04.03.2026/11:00:00", dfqs(1))
+        ' Fr has no line in the reference file: no tolerances
+        Assert.DoesNotContain(dfqs(1), Function(l) l.StartsWith("K2113/2"))
     End Sub
 
     <Fact>
@@ -109,6 +113,8 @@ Public Class LoaderModulesTests
         Assert.Contains("K0008/0 BIANCHI", dfq)
         Assert.Contains("K2001/1 Ra", dfq)
         Assert.Contains("K0001/1 0.8120000000", dfq)
+        Assert.Contains("K2142/1 um", dfq)
+        Assert.DoesNotContain(dfq, Function(l) l.StartsWith("K2113/"))
     End Sub
 
     ''' <summary>A gear report table: cells Row/Col whose text is the Value of the second child
