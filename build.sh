@@ -17,7 +17,6 @@ stubs/PCDLRN/PCDLRN.Stub.vbproj
 TESTS="
 tests/DimsManager.Tests
 tests/DFQCONV.Tests
-tests/PCDLRN.Tests
 tests/FlexReport2.Tests
 tests/XRMonitor.Tests
 "

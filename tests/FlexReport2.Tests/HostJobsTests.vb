@@ -8,7 +8,8 @@ Public Class HostJobsTests
 
     Private ReadOnly Active As String = Path.Combine(AppDir, "PCDLRN.active")
 
-    ' A comment, a size, and a position of a feature control frame with datums A and B.
+    ' A comment, a trace field, a size, an unmarked size, a position and a feature control frame
+    ' position with datums A and B, in the stand-in's part program layout.
     Private Shared ReadOnly Program As String() = {
         "PartName;SHAFT-01",
         "SerialNumber;SN42",
@@ -17,9 +18,19 @@ Public Class HostJobsTests
         "Command;170;;True;False",
         "Toggle;190;0;2",
         "Text;189;1;Bore check",
+        "Command;191;;True;False",
+        "Text;257;0;K0053",
+        "Text;1072;0;Order",
+        "Text;258;0;ORD-7",
         "Command;1202;DIA1;True;True",
         "Text;3;1;CIR1",
         "Dimension;D;0;20;20.01;0.05;0.05;0;0;0",
+        "Command;1202;DIA2;False;True",
+        "Text;3;1;CIR9",
+        "Dimension;D;0;30;30.5;0.05;0.05;0;0;0",
+        "Command;1209;LOC1;True;True",
+        "Text;3;1;CIR1",
+        "Dimension;TP;0;0;0.04;0.1;0;0;0;0",
         "Command;184;FCF1;True;False",
         "Toggle;165;0;1",
         "Toggle;708;0;2",
@@ -32,8 +43,11 @@ Public Class HostJobsTests
         "Value;693;1;0.1",
         "Value;658;1;0.02",
         "Text;690;1;X",
+        "Text;690;2;Y",
         "Value;691;1;10",
-        "Value;692;1;10.01"}
+        "Value;692;1;10.01",
+        "Value;691;2;5",
+        "Value;692;2;4.995"}
 
     ''' <summary>Writes the part program in the folder and makes it the active one.</summary>
     Private Function Open(ByVal folder As String, ByVal lines As String()) As String
@@ -66,15 +80,18 @@ Public Class HostJobsTests
     Public Sub PcdToFlrWritesTheDimensionsOfTheActivePartProgram()
         Dim outDir As String = Prepare(Exchange)
         LinkToExchangeFile("C:/hexagon/flexreport2/flexreport2.txt")
-        Open(outDir, Program)
+        Dim prg As String = Open(outDir, Program)
         RunMain({"/PCD->FLR", "/PATH=" & outDir, "/FILE=shaft.flr"})
         Assert.Empty(Messages)
+        ' the comment command's trace field comes fourth; the unmarked DIA2 gives no row
         Dim flr As String() = File.ReadAllLines(Path.Combine(outDir, "shaft.flr"))
-        Assert.Equal({"C1=SHAFT-01", "C2=SN42", "C3=C"}, flr.Take(3))
+        Assert.Equal({"C1=SHAFT-01", "C2=SN42", "C3=C", "C4=ORD-7", "C5=" & prg}, flr.Take(5))
         Assert.Equal({"$Bore check",
                       "          ,DIA1,0,D,20,0.05,-0.05,20.01,0,0",
-                      "          ,FCF1,0,POS,0,0.12,0,0.03,1,0",
-                      "          ,FCF1,0,X,10,0,0,10.01,1,1",
+                      "          ,LOC1,0,TP,0,0.1,0,0.04,1,0",
+                      "          ,FCF1,0,POS,0,0.12,0,0.03,2,0",
+                      "          ,FCF1,0,X,10,0,0,10.01,2,2",
+                      "          ,FCF1,0,Y,5,0,0,4.995,2,2",
                       "$END$"}, flr.Skip(Array.IndexOf(flr, "$END$") + 1))
     End Sub
 
@@ -102,7 +119,7 @@ Public Class HostJobsTests
                 Next
             End Sub)
         Assert.Empty(Messages)
-        Assert.Equal({"DIA1 D 20.010", "FCF1 POS 0.030", " X 10.010"}, names)
+        Assert.Equal({"DIA1 D 20.010", "LOC1 TP 0.040", "FCF1 POS 0.030", " X 10.010", " Y 4.995"}, names)
     End Sub
 
     <Fact>
