@@ -1,3 +1,6 @@
+''' <summary>
+''' The Calypso loader on a hdr/chr pair, written out by CreateDFQ.
+''' </summary>
 Public Class CalypsoDfqTests
     ' The converter's default Calypso settings (ResetSettings of the converter).
     Const HdrColumns As String = "1|9|20|21|36|39|87|88"
@@ -29,22 +32,13 @@ Public Class CalypsoDfqTests
         Return String.Join(vbTab, f)
     End Function
 
-    ''' <summary>
-    ''' A new work folder with a hdr/chr pair of two characteristics, loaded by LoadCalypso.
-    ''' </summary>
-    Friend Shared Function LoadSample() As clsInspections
-        NewWorkFolder()
+    <Fact>
+    Public Sub LoadCalypsoThenCreateDFQ_WritesPartFieldsAndMeasuredValues()
+        Dim folder As String = NewWorkFolder()
         WriteCrLf("PART1_HDR.TXT", "header", HeaderLine(), "END")
         WriteCrLf("PART1_CHR.TXT", "headings", CharLine("DIA1", "D", "10.000", "0.050", "-0.050", "10.012"), CharLine("ANG1", "A", "30°30'", "0°1'", "-0°1'", "30°30'36"""), "END")
         Dim dims As New clsInspections
         Assert.True(dims.LoadCalypso("1", "PART1_HDR.TXT", "", HdrColumns, HdrTFNames, HdrKFields, ChrColumns, ChrTFNames, ChrKFields))
-        Return dims
-    End Function
-
-    <Fact>
-    Public Sub LoadCalypsoThenCreateDFQ_WritesPartFieldsAndMeasuredValues()
-        Dim dims As clsInspections = LoadSample()
-        Dim folder As String = Directory.GetCurrentDirectory()
         Assert.True(dims.CreateDFQ(0, folder, "out", 3, 0, ""))
 
         Dim dfq As String() = File.ReadAllLines(Path.Combine(folder, "out.dfq"))

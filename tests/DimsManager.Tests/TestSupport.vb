@@ -43,11 +43,4 @@ Public Module TestSupport
         t.Start()
         Return t
     End Function
-
-    ''' <summary>
-    ''' The folder of the library, where it looks for its rules files.
-    ''' </summary>
-    Public Function LibraryFolder() As String
-        Return Path.GetDirectoryName(GetType(clsInspections).Assembly.Location)
-    End Function
 End Module

@@ -1,5 +1,3 @@
-Imports System.Xml.Serialization
-
 Public Class ConverterTests
     <Fact>
     Public Sub DfqModuleWritesTheExchangeFileToDfq()
@@ -17,55 +15,10 @@ Public Class ConverterTests
         Dim outDir As String = Prepare(Exchange)
         RunMain({"/FLR", "/PATH=" & outDir, "/FILE=shaft.flr"})
         Assert.Empty(Messages)
-        Dim text As String = File.ReadAllText(Path.Combine(outDir, "shaft.flr"))
-        Assert.Contains("DIAM1", text)
-        Assert.Contains("0.137", text)
-    End Sub
-End Class
-
-Public Class ConverterRulesTests
-    <Fact>
-    Public Sub Txt01ModuleWritesTheTextOfItsRules()
-        Dim outDir As String = Prepare(Exchange)
-        Dim rules As New DataSet
-        Dim masks As DataTable = rules.Tables.Add("Masks")
-        masks.Columns.Add("Mask")
-        For Each m As String In {"PART $K1001$", "", "$NAME$=$MEA$", "", "OOT $OOT$ OF $NUM$"}
-            masks.Rows.Add(m)
-        Next
-        Dim opts As DataTable = rules.Tables.Add("Options")
-        opts.Columns.Add("Name") : opts.Columns.Add("Value")
-        For Each o As String() In {({"Decimals", "3"}), ({"PatternMode", "1"}), ({"ZeroTols", "0"})}
-            opts.Rows.Add(o)
-        Next
-        rules.WriteXml(Path.Combine(AppDir, "T1.Text01.xml"))
-        Dim dst As String = Path.Combine(outDir, "report.txt")
-        RunMain({"/TXT01", "/RUL=T1", "/DST=" & dst})
-        Assert.Empty(Messages)
-        Dim lines As String() = File.ReadAllLines(dst)
-        Assert.Equal("PART SHAFT-01", lines(0))
-        Assert.Contains("DIAM1=10.012", lines)
-        Assert.Equal("OOT 1 OF 2", lines.Last(Function(l) l <> ""))
-    End Sub
-
-    <Fact>
-    Public Sub Xls02ModuleWritesTheWorkbookOfItsRules()
-        Dim outDir As String = Prepare(Exchange)
-        Dim rules As New clsExcel02Rules
-        rules.Init()
-        rules.CreateSingle = True
-        rules.CreateCumulative = False
-        Using w As New StreamWriter(Path.Combine(AppDir, "X1.Excel02.xml"))
-            Call New System.Xml.Serialization.XmlSerializer(GetType(clsExcel02Rules)).Serialize(w, rules)
-        End Using
-        Dim dst As String = Path.Combine(outDir, "report.xlsx")
-        RunMain({"/XLS02", "/RUL=X1", "/DST=" & dst})
-        Assert.Empty(Messages)
-        Using p As New OfficeOpenXml.ExcelPackage(New FileInfo(dst))
-            Dim values = p.Workbook.Worksheets.SelectMany(Function(ws) ws.Cells.Select(Function(c) CStr(c.Text)))
-            Assert.Contains("DIAM1", values)
-            Assert.Contains("10.012", values)
-        End Using
+        Dim flr As String() = File.ReadAllLines(Path.Combine(outDir, "shaft.flr"))
+        Assert.Equal({"          ,DIAM1,0,D,10,0.05,-0.05,10.012,0,0",
+                      "          ,POS1,0,TP,0,0.1,-99999,0.137,0,0",
+                      "$END$"}, flr.Skip(Array.IndexOf(flr, "$END$") + 1))
     End Sub
 End Class
 

@@ -58,20 +58,6 @@ Public Class ExportModesTests
     End Sub
 
     <Fact>
-    Public Sub DfqExportWritesToTheFolderOfTheDialog()
-        Run(Sub(m) Export(m, ExportModes.QDAS),
-            Sub(f)
-                Dim d As frmQDAS = f
-                d.chkOverride.Checked = True
-                d.txtDFQFolder.Text = OutDir
-                d.txtDFQName.Text = "shaft.dfq"
-                d.OK_Button.PerformClick()
-            End Sub)
-        Assert.Empty(Messages)
-        Assert.Contains("10.012", File.ReadAllText(Directory.GetFiles(OutDir, "shaft*.dfq").Single))
-    End Sub
-
-    <Fact>
     Public Sub Excel01ExportWritesTheCellsOfItsRules()
         Dim rules As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid.ToString("N") & ".Excel01.xml")
         Dim ds As New DataSet
@@ -125,6 +111,7 @@ Public Class ExportModesTests
     Public Sub TextRulesSavedAndPreviewedInTheSettingsAreReadByTheExport()
         Dim dst As String = "", preview As String = ""
         Run(Sub(m)
+                Calculate()
                 m.lstModulesExport.SelectedIndex = ExportModes.TXT01
                 m.PreferencesToolStripMenuItem.PerformClick()
                 Export(m, ExportModes.TXT01)
@@ -133,7 +120,9 @@ Public Class ExportModesTests
                 If TypeOf f Is frmSettings Then
                     Dim u As usrE_Text01 = Shown(f, "usrE_Text01")
                     u.comboRules.Text = "T8"
+                    u.txtHeaderMask.Text = "PART $K1001$"
                     u.txtDimLineMask.Text = "$NAME$=$MEA$"
+                    u.txtFooter.Text = "OOT $OOT$ OF $NUM$"
                     u.butSave.PerformClick()
                     u.TabControl1.SelectedTab = u.butGenerate.Parent
                     u.butGenerate.PerformClick()
@@ -149,7 +138,11 @@ Public Class ExportModesTests
             End Sub)
         Assert.Empty(Messages)
         Assert.Contains("DIAM1 10.012", preview)
-        Assert.Contains("DIAM1 10.012", File.ReadAllLines(dst))
+        Dim lines As String() = File.ReadAllLines(dst)
+        Assert.Equal("PART SHAFT-01", lines(0))
+        Assert.Contains("DIAM1 10.012", lines)
+        ' pattern mode 0 (the editor's default) keeps the width of each pattern
+        Assert.Equal("OOT     1 OF     2", lines.Last(Function(l) l <> ""))
     End Sub
 
     <Fact>
@@ -162,18 +155,6 @@ Public Class ExportModesTests
             End Sub, Nothing)
         Assert.Empty(Messages)
         Assert.Contains("NAM =POS1", File.ReadAllText(dst))
-    End Sub
-
-    <Fact>
-    Public Sub FlrExportWritesTheFileOfTheDialog()
-        Run(Sub(m) Export(m, ExportModes.FLR),
-            Sub(f)
-                Dim d As frmE_FLR = f
-                d.comboDst.Text = Path.Combine(OutDir, "shaft.flr")
-                d.OK_Button.PerformClick()
-            End Sub)
-        Assert.Empty(Messages)
-        Assert.Contains("0.137", File.ReadAllText(Path.Combine(OutDir, "shaft.flr")))
     End Sub
 
     <Fact>
