@@ -175,7 +175,8 @@ Public Class CalcMergeExcel01Tests
             p.Save()
         End Using
 
-        ' The rules as the rules editor saves them (DataSet.WriteXml of its three tables).
+        ' The rules as the editor usrE_Excel01 saves them: DataSet.WriteXml of its three tables, the
+        ' first two as ToDataSet makes them with its sheet and cell columns added.
         Dim rules As New DataSet
         Dim tfs As DataTable = rules.Tables.Add("Table1")
         For Each c As String In {"Nome", "Valore", "Campo K", "Foglio", "Cella"}
@@ -186,7 +187,7 @@ Public Class CalcMergeExcel01Tests
         For Each c As String In {"Nome", "Asse", "Nominale", "Tol.Sup.", "Tol.Inf.", "Misurato", "Deviazione", "OOT", "Foglio", "Cella Nom", "Cella TS", "Cella TI", "Cella Mea", "Cella Dev", "ID", "Cella Nome", "Cella Asse"}
             dimsT.Columns.Add(c, GetType(String))
         Next
-        dimsT.Rows.Add("CIR1", "D", "", "", "", "", "", "", "Report", "C5", "D5", "E5", "F5", "G5", "", "A5", "B5")
+        dimsT.Rows.Add("CIR1", "D", "10.000", "0.050", "-0.050", "10.023", "0.023", "0.000", "Report", "C5", "D5", "E5", "F5", "G5", "", "A5", "B5")
         Dim settings As DataTable = rules.Tables.Add("Settings")
         settings.Columns.Add("Impostazione")
         settings.Columns.Add("Valore")

@@ -7,9 +7,9 @@
 Public Class ExportModesTests
     Private OutDir As String
 
-    Private Sub Run(ByVal onMain As Action(Of frmMain), ByVal onDialog As Action(Of Form))
-        OutDir = Prepare(Exchange, "LoadLastDimensions", "True")
-        WriteInspectionsXml(Exchange)
+    Private Sub Run(ByVal onMain As Action(Of frmMain), ByVal onDialog As Action(Of Form), Optional ByVal exchangeText As String = Exchange)
+        OutDir = Prepare(exchangeText, "LoadLastDimensions", "True")
+        WriteInspectionsXml(exchangeText)
         Dim seen As New List(Of Form)
         Try
             Using MessageBoxCloser(Sub(f)
@@ -57,25 +57,35 @@ Public Class ExportModesTests
         modMain.myDims.CalcOOT(-1)
     End Sub
 
+    ''' <summary>The Excel01 editor of the settings window saves the rules beside the part program
+    ''' of the FileName trace field, where the export dialog finds them. The editor saves only with
+    ''' a template name; no file is at that path, so the export starts a new workbook.</summary>
     <Fact>
     Public Sub Excel01ExportWritesTheCellsOfItsRules()
-        Dim rules As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid.ToString("N") & ".Excel01.xml")
-        Dim ds As New DataSet
-        ds.Tables.Add("Table1").Columns.AddRange({New DataColumn("Nome"), New DataColumn("Foglio"), New DataColumn("Cella")})
-        ds.Tables(0).Rows.Add("Part", "", "A1")
-        ds.Tables.Add("Table2").Columns.AddRange({New DataColumn("Foglio"), New DataColumn("Cella Mea")})
-        ds.Tables(1).Rows.Add("", "B2")
-        ds.WriteXml(rules)
+        Dim prg As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid.ToString("N") & ".prg")
         Dim dst As String = ""
-        Run(Sub(m) Export(m, ExportModes.Excel01),
+        Run(Sub(m)
+                m.lstModulesExport.SelectedIndex = ExportModes.Excel01
+                m.PreferencesToolStripMenuItem.PerformClick()
+                Export(m, ExportModes.Excel01)
+            End Sub,
             Sub(f)
-                Dim d As frmExcel01 = f
-                dst = Path.Combine(OutDir, "report.xlsx")
-                d.ComboBox2.Text = rules
-                d.ComboBox3.Text = dst
-                d.OK_Button.PerformClick()
-            End Sub)
+                If TypeOf f Is frmSettings Then
+                    Dim u As usrE_Excel01 = Shown(f, "usrE_Excel01")
+                    u.DataSet1.Tables(0).Select("Nome = 'Part'")(0)("Cella") = "A1"
+                    u.DataSet1.Tables(1).Rows(0)("Cella Mea") = "B2"
+                    u.txtModelName.Text = Path.Combine(OutDir, "model.xlsx")
+                    u.butSave.PerformClick()
+                    f.Close()
+                Else
+                    Dim d As frmExcel01 = f
+                    dst = Path.Combine(OutDir, "report.xlsx")
+                    d.ComboBox3.Text = dst
+                    d.OK_Button.PerformClick()
+                End If
+            End Sub, Exchange.Replace("#DIMENSIONS", ";FileName;" & prg & vbCrLf & "#DIMENSIONS"))
         Assert.Empty(Messages)
+        Assert.True(File.Exists(Path.ChangeExtension(prg, ".Excel01.xml")))
         Assert.Equal({"SHAFT-01", "10.012"}, Cells(dst).Where(Function(s) s <> "").ToArray)
     End Sub
 
