@@ -1,7 +1,10 @@
 ''' <summary>
-''' Helpers of the library tests: a fresh working folder and files written in it.
+''' Helpers of the library tests: a fresh working folder, files written in it, and closing the
+''' message boxes the library shows.
 ''' </summary>
 Public Module TestSupport
+    Public Messages As New List(Of String)
+
     ''' <summary>
     ''' Makes a new empty folder and makes it the current one, so that relative names land there.
     ''' </summary>
@@ -20,9 +23,24 @@ Public Module TestSupport
     End Sub
 
     ''' <summary>
-    ''' The folder of the library, where it looks for its rules files.
+    ''' Starts a WinForms timer that closes each message box that shows and keeps its text in
+    ''' Messages (emptied first); dispose it when done.
     ''' </summary>
-    Public Function LibraryFolder() As String
-        Return Path.GetDirectoryName(GetType(clsInspections).Assembly.Location)
+    Public Function MessageBoxCloser() As Windows.Forms.Timer
+        Messages.Clear()
+        Dim t As New Windows.Forms.Timer With {.Interval = 200}
+        AddHandler t.Tick, Sub()
+                               For Each f As Windows.Forms.Form In Windows.Forms.Application.OpenForms.Cast(Of Windows.Forms.Form).ToList()
+                                   If f.GetType.Name.Contains("MessageBox") Then
+                                       ' the text stands in a private String field of the message form
+                                       Messages.Add(f.GetType.GetFields(Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic) _
+                                           .Where(Function(x) x.FieldType Is GetType(String) AndAlso x.Name.ToLower.Contains("text")) _
+                                           .Select(Function(x) CStr(x.GetValue(f))).FirstOrDefault(Function(v) v <> ""))
+                                       f.Close()
+                                   End If
+                               Next
+                           End Sub
+        t.Start()
+        Return t
     End Function
 End Module

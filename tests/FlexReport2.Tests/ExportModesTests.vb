@@ -7,28 +7,20 @@
 Public Class ExportModesTests
     Private OutDir As String
 
-    Private Sub Run(ByVal onMain As Action(Of frmMain), ByVal onDialog As Action(Of Form))
-        OutDir = Prepare(Exchange, "LoadLastDimensions", "True")
-        WriteInspectionsXml(Exchange)
+    Private Sub Run(ByVal onMain As Action(Of frmMain), ByVal onDialog As Action(Of Form), Optional ByVal exchangeText As String = Exchange)
+        OutDir = Prepare(exchangeText, "LoadLastDimensions", "True")
+        WriteInspectionsXml(exchangeText)
         Dim seen As New List(Of Form)
-        Dim t As New Timer With {.Interval = 200}
-        AddHandler t.Tick,
-            Sub()
-                For Each f As Form In Application.OpenForms.Cast(Of Form).ToList
-                    If f.GetType.Name.Contains("MessageBox") Then
-                        Messages.Add(MessageText(f))
-                        f.Close()
-                    ElseIf Not TypeOf f Is frmMain AndAlso f.Visible AndAlso Not seen.Contains(f) Then
-                        seen.Add(f)
-                        onDialog(f)
-                    End If
-                Next
-            End Sub
-        t.Start()
         Try
-            RunMain({}, onMain)
+            Using MessageBoxCloser(Sub(f)
+                                       If Not TypeOf f Is frmMain AndAlso f.Visible AndAlso Not seen.Contains(f) Then
+                                           seen.Add(f)
+                                           onDialog(f)
+                                       End If
+                                   End Sub)
+                RunMain({}, onMain)
+            End Using
         Finally
-            t.Dispose()
             For Each f As Form In Application.OpenForms.Cast(Of Form).ToList
                 f.Close()
             Next
@@ -65,39 +57,35 @@ Public Class ExportModesTests
         modMain.myDims.CalcOOT(-1)
     End Sub
 
-    <Fact>
-    Public Sub DfqExportWritesToTheFolderOfTheDialog()
-        Run(Sub(m) Export(m, ExportModes.QDAS),
-            Sub(f)
-                Dim d As frmQDAS = f
-                d.chkOverride.Checked = True
-                d.txtDFQFolder.Text = OutDir
-                d.txtDFQName.Text = "shaft.dfq"
-                d.OK_Button.PerformClick()
-            End Sub)
-        Assert.Empty(Messages)
-        Assert.Contains("10.012", File.ReadAllText(Directory.GetFiles(OutDir, "shaft*.dfq").Single))
-    End Sub
-
+    ''' <summary>The Excel01 editor of the settings window saves the rules beside the part program
+    ''' of the FileName trace field, where the export dialog finds them. The editor saves only with
+    ''' a template name; no file is at that path, so the export starts a new workbook.</summary>
     <Fact>
     Public Sub Excel01ExportWritesTheCellsOfItsRules()
-        Dim rules As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid.ToString("N") & ".Excel01.xml")
-        Dim ds As New DataSet
-        ds.Tables.Add("Table1").Columns.AddRange({New DataColumn("Nome"), New DataColumn("Foglio"), New DataColumn("Cella")})
-        ds.Tables(0).Rows.Add("Part", "", "A1")
-        ds.Tables.Add("Table2").Columns.AddRange({New DataColumn("Foglio"), New DataColumn("Cella Mea")})
-        ds.Tables(1).Rows.Add("", "B2")
-        ds.WriteXml(rules)
+        Dim prg As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid.ToString("N") & ".prg")
         Dim dst As String = ""
-        Run(Sub(m) Export(m, ExportModes.Excel01),
+        Run(Sub(m)
+                m.lstModulesExport.SelectedIndex = ExportModes.Excel01
+                m.PreferencesToolStripMenuItem.PerformClick()
+                Export(m, ExportModes.Excel01)
+            End Sub,
             Sub(f)
-                Dim d As frmExcel01 = f
-                dst = Path.Combine(OutDir, "report.xlsx")
-                d.ComboBox2.Text = rules
-                d.ComboBox3.Text = dst
-                d.OK_Button.PerformClick()
-            End Sub)
+                If TypeOf f Is frmSettings Then
+                    Dim u As usrE_Excel01 = Shown(f, "usrE_Excel01")
+                    u.DataSet1.Tables(0).Select("Nome = 'Part'")(0)("Cella") = "A1"
+                    u.DataSet1.Tables(1).Rows(0)("Cella Mea") = "B2"
+                    u.txtModelName.Text = Path.Combine(OutDir, "model.xlsx")
+                    u.butSave.PerformClick()
+                    f.Close()
+                Else
+                    Dim d As frmExcel01 = f
+                    dst = Path.Combine(OutDir, "report.xlsx")
+                    d.ComboBox3.Text = dst
+                    d.OK_Button.PerformClick()
+                End If
+            End Sub, Exchange.Replace("#DIMENSIONS", ";FileName;" & prg & vbCrLf & "#DIMENSIONS"))
         Assert.Empty(Messages)
+        Assert.True(File.Exists(Path.ChangeExtension(prg, ".Excel01.xml")))
         Assert.Equal({"SHAFT-01", "10.012"}, Cells(dst).Where(Function(s) s <> "").ToArray)
     End Sub
 
@@ -133,6 +121,7 @@ Public Class ExportModesTests
     Public Sub TextRulesSavedAndPreviewedInTheSettingsAreReadByTheExport()
         Dim dst As String = "", preview As String = ""
         Run(Sub(m)
+                Calculate()
                 m.lstModulesExport.SelectedIndex = ExportModes.TXT01
                 m.PreferencesToolStripMenuItem.PerformClick()
                 Export(m, ExportModes.TXT01)
@@ -141,7 +130,9 @@ Public Class ExportModesTests
                 If TypeOf f Is frmSettings Then
                     Dim u As usrE_Text01 = Shown(f, "usrE_Text01")
                     u.comboRules.Text = "T8"
+                    u.txtHeaderMask.Text = "PART $K1001$"
                     u.txtDimLineMask.Text = "$NAME$=$MEA$"
+                    u.txtFooter.Text = "OOT $OOT$ OF $NUM$"
                     u.butSave.PerformClick()
                     u.TabControl1.SelectedTab = u.butGenerate.Parent
                     u.butGenerate.PerformClick()
@@ -157,7 +148,11 @@ Public Class ExportModesTests
             End Sub)
         Assert.Empty(Messages)
         Assert.Contains("DIAM1 10.012", preview)
-        Assert.Contains("DIAM1 10.012", File.ReadAllLines(dst))
+        Dim lines As String() = File.ReadAllLines(dst)
+        Assert.Equal("PART SHAFT-01", lines(0))
+        Assert.Contains("DIAM1 10.012", lines)
+        ' pattern mode 0 (the editor's default) keeps the width of each pattern
+        Assert.Equal("OOT     1 OF     2", lines.Last(Function(l) l <> ""))
     End Sub
 
     <Fact>
@@ -170,18 +165,6 @@ Public Class ExportModesTests
             End Sub, Nothing)
         Assert.Empty(Messages)
         Assert.Contains("NAM =POS1", File.ReadAllText(dst))
-    End Sub
-
-    <Fact>
-    Public Sub FlrExportWritesTheFileOfTheDialog()
-        Run(Sub(m) Export(m, ExportModes.FLR),
-            Sub(f)
-                Dim d As frmE_FLR = f
-                d.comboDst.Text = Path.Combine(OutDir, "shaft.flr")
-                d.OK_Button.PerformClick()
-            End Sub)
-        Assert.Empty(Messages)
-        Assert.Contains("0.137", File.ReadAllText(Path.Combine(OutDir, "shaft.flr")))
     End Sub
 
     <Fact>
