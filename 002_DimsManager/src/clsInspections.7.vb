@@ -159,8 +159,11 @@ Partial Public Class clsInspections
                         Tf.Name = "Timestamp"
                         Dim dt As Date, v As String = Tf.Value
                         If v Like "##-##-#### ##:##:##" Then v = Mid(v, 7, 4) & Mid(v, 3, 4) & Left(v, 2) & Mid(v, 11)
-                        If Not Date.TryParse(v, dt) Then v = Tf.Value
-                        If Date.TryParse(v, dt) Then Insp.InspDate = dt
+                        If Date.TryParse(v, dt) Then
+                            Insp.InspDate = dt
+                        ElseIf Date.TryParse(Tf.Value, dt) Then
+                            Insp.InspDate = dt
+                        End If
                     Case Else
                         Tf.Name = "C" & n
                         If n <= Names.Length Then If Names(n - 1) <> "" Then Tf.Name = Names(n - 1)
@@ -212,9 +215,8 @@ Partial Public Class clsInspections
     ''' unreadable.
     ''' </summary>
     Public Function LoadInspectionFromTXT(ByVal FileName As String, ByVal InspID As String, ByVal Decimals As Integer, ByVal Criteria As String, ByVal TolUsage As Double) As Boolean
-        If Not My.Computer.FileSystem.FileExists(FileName) Then Return False
         Dim Crit As String() = (Criteria & "").Split(New Char() {","c, ";"c, " "c}, StringSplitOptions.RemoveEmptyEntries)
-        ' A name that exists but cannot be read (a link to no file) counts as missing.
+        ' A missing file, or a name that exists but cannot be read (a link to no file), gives False.
         Dim Lines As String()
         Try
             Lines = File.ReadAllLines(FileName, System.Text.Encoding.Default)

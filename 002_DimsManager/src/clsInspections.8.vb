@@ -73,7 +73,7 @@ Partial Public Class clsInspections
         If HdrLines <> "" Then
             For h As Integer = 0 To HdrLines_Vec.Length - 1
                 Try
-                    myInsp.TraceFields.Add(NewLoaderTF(HdrTFNames_Vec(h), HdrKFields_Vec(h), Mid(Lines(CInt(HdrLines_Vec(h)) - 1), InStrRev(Lines(CInt(HdrLines_Vec(h)) - 1), vbTab) + 1).Trim))
+                    myInsp.TraceFields.Add(NewLoaderTF(HdrTFNames_Vec(h), HdrKFields_Vec(h), LastTabField(Lines(CInt(HdrLines_Vec(h)) - 1))))
                 Catch ex As Exception
 
                 End Try
@@ -82,7 +82,7 @@ Partial Public Class clsInspections
 
         Dim DateSTR As DateTime = Now
         Try
-            If HdrDateTime <> "" Then DateSTR = DateTime.Parse(Mid(Lines(CInt(HdrDateTime) - 1), InStrRev(Lines(CInt(HdrDateTime) - 1), vbTab) + 1).Trim)
+            If HdrDateTime <> "" Then DateSTR = DateTime.Parse(LastTabField(Lines(CInt(HdrDateTime) - 1)))
         Catch ex As Exception
             DateSTR = Now
         End Try
@@ -330,6 +330,13 @@ Partial Public Class clsInspections
     ''' </summary>
     Private Function ReadLoaderLines(ByVal FileName As String) As String()
         Return My.Computer.FileSystem.ReadAllText(FileName, System.Text.Encoding.GetEncoding("iso-8859-1")).Split(New String() {vbCrLf, vbLf}, StringSplitOptions.None)
+    End Function
+
+    ''' <summary>
+    ''' The last tab-separated field of a line, trimmed.
+    ''' </summary>
+    Private Function LastTabField(ByVal Line As String) As String
+        Return Mid(Line, InStrRev(Line, vbTab) + 1).Trim
     End Function
 
     Private Function NewLoaderTF(ByVal Name As String, ByVal KField As String, ByVal Value As String) As clsTraceField
