@@ -57,21 +57,6 @@ Public Class HostJobsTests
         Return prg
     End Function
 
-    ''' <summary>The host jobs write the exchange file under one spelling of the install folder
-    ''' and read it under another (both opened with "/" here, while File.Exists looks for a name
-    ''' with "\" as such): each name given is made to lead to the file that Prepare wrote, as
-    ''' run.sh's links do, unless it already does.</summary>
-    Private Shared Sub LinkToExchangeFile(ParamArray names As String())
-        Const target As String = "c:/Hexagon/FlexReport2/flexreport2.txt"
-        For Each name As String In names
-            Dim mark As String = Guid.NewGuid.ToString
-            File.WriteAllText(target, mark)
-            If File.Exists(name) AndAlso File.ReadAllText(name) = mark Then Continue For
-            If name.Contains("/") Then Directory.CreateDirectory(Path.GetDirectoryName(name))
-            Process.Start("ln", "-sfn """ & Path.GetFullPath(target) & """ """ & name & """").WaitForExit()
-        Next
-    End Sub
-
     Public Sub Dispose() Implements IDisposable.Dispose
         File.Delete(Active)
     End Sub
@@ -79,7 +64,6 @@ Public Class HostJobsTests
     <Fact>
     Public Sub PcdToFlrWritesTheDimensionsOfTheActivePartProgram()
         Dim outDir As String = Prepare(Exchange)
-        LinkToExchangeFile("C:/hexagon/flexreport2/flexreport2.txt")
         Dim prg As String = Open(outDir, Program)
         RunMain({"/PCD->FLR", "/PATH=" & outDir, "/FILE=shaft.flr"})
         Assert.Empty(Messages)
@@ -107,7 +91,6 @@ Public Class HostJobsTests
     <Fact>
     Public Sub MainWindowLiveImportShowsTheDimensions()
         Dim outDir As String = Prepare(Exchange)
-        LinkToExchangeFile("C:/appvendor/flexreport2/flexreport2.txt", "c:/AppVendor/FlexReport2/flexreport2.txt", "c:\AppVendor\FlexReport2\flexreport2.txt")
         Open(outDir, Program)
         Dim names As New List(Of String)
         RunMain({},
@@ -142,17 +125,17 @@ Public Class HostJobsTests
     <Fact>
     Public Sub BatchImportCalculatesEachPartProgram()
         Dim outDir As String = Prepare(Exchange)
-        LinkToExchangeFile("C:/Example/flexreport2/flexreport2.txt", "c:/Example/FlexReport2/flexreport2.txt", "c:\Example\FlexReport2\flexreport2.txt")
         File.WriteAllText(Active, "")
         For Each p As String() In {({"A", "20.01"}), ({"B", "20.2"})}
             File.WriteAllLines(Path.Combine(outDir, p(0) & ".PRG"), {"PartName;" & p(0), "Command;1202;DIA1;True;True", "Dimension;D;0;20;" & p(1) & ";0.05;0.05;0;0;0"})
         Next
-        Dim rows As New List(Of String)
+        Dim rows As New List(Of String), clicked As Boolean
         RunMain({},
             Sub(m)
                 Using MessageBoxCloser(Sub(f)
                                            Dim b As frmI_PCDBatch = TryCast(f, frmI_PCDBatch)
-                                           If b Is Nothing OrElse Not b.Visible OrElse Not b.Button2.Enabled Then Exit Sub
+                                           If b Is Nothing OrElse Not b.Visible OrElse clicked Then Exit Sub
+                                           clicked = True
                                            b.DataSet1.Tables(0).Rows.Add("A.PRG", outDir)
                                            b.DataSet1.Tables(0).Rows.Add("B.PRG", outDir)
                                            b.Button2.PerformClick()

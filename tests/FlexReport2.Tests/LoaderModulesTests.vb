@@ -17,14 +17,11 @@ Public Class LoaderModulesTests
         Return Directory.GetFiles(outDir, "out*.dfq").OrderBy(Function(f) f).Select(Function(f) File.ReadAllLines(f)).ToArray
     End Function
 
-    ''' <summary>Writes a file where the code opens a fixed Windows path: the folder name with
-    ''' slashes (what File.Open maps it to) and a link named with the backslashes (what
-    ''' File.Exists looks for).</summary>
+    ''' <summary>Writes a file where the code opens a fixed Windows path of the install folder,
+    ''' under its name with slashes (what File.Open maps it to).</summary>
     Private Shared Sub WriteFixedPath(ByVal windowsPath As String, ByVal text As String)
-        Dim mapped As String = windowsPath.Replace("\", "/")
-        Directory.CreateDirectory(Path.GetDirectoryName(mapped))
-        File.WriteAllText(mapped, text.Replace("|", vbCrLf))
-        Process.Start("ln", "-sfn """ & Path.GetFullPath(mapped) & """ """ & windowsPath & """").WaitForExit()
+        LayOutInstallFolder()
+        File.WriteAllText(windowsPath.Replace("\", "/"), text.Replace("|", vbCrLf))
     End Sub
 
     <Fact>
@@ -107,8 +104,7 @@ Public Class LoaderModulesTests
 
     <Fact>
     Public Sub TaylorHobsonCsvToDfqWithLotPartAndOperatorOfItsSideFile()
-        Directory.CreateDirectory("C:/Hexagon/FlexReport2")
-        File.WriteAllLines("C:/Hexagon/FlexReport2/CSV_TaylorHobson.txt", {"Lot=L-9", "PartNumber=PN-4", "Operator=BIANCHI"})
+        WriteFixedPath("C:\Hexagon\FlexReport2\CSV_TaylorHobson.txt", "Lot=L-9|PartNumber=PN-4|Operator=BIANCHI")
         Dim dfq As String() = Convert("/CSVTaylorHobson->DFQ", "t.csv", "Parameter,Value,Unit|Ra,0.812,um").Single
         Assert.Contains("K1001 PN-4", dfq)
         Assert.Contains("K0006/0 L-9", dfq)

@@ -5,9 +5,7 @@ Imports System.Xml.Serialization
 ''' <summary>
 ''' Runs the converter's modMain.main in this process, as its start does, on files the tests
 ''' write: Settings.xml in the program's folder and the exchange file where the code reads it
-''' (c:\Hexagon\FlexReport2\flexreport2.txt: under Mono with MONO_IOMAP=all it is opened as
-''' c:/Hexagon/FlexReport2/flexreport2.txt in the working folder, while File.Exists looks for one
-''' file of that name with backslashes, so that name is linked to the file).
+''' (c:\Hexagon\FlexReport2\flexreport2.txt, in the install folder laid out as run.sh does).
 ''' Message boxes are closed and their texts kept; the main window is handed to a check and closed.
 ''' </summary>
 Public Module TestSupport
@@ -33,15 +31,34 @@ Public Module TestSupport
         Next
         modMain.AppSettings.SaveSettings()
         modMain.myDims.Inspections.Clear()
-        Directory.CreateDirectory("c:/Hexagon/FlexReport2")
+        LayOutInstallFolder()
         File.WriteAllText("c:/Hexagon/FlexReport2/flexreport2.txt", exchangeText)
-        If Not File.Exists(ExchangeFile) Then
-            Process.Start("ln", "-sfn ""c:/Hexagon/FlexReport2/flexreport2.txt"" """ & ExchangeFile & """").WaitForExit()
-        End If
         Dim outDir As String = Path.Combine(Path.GetTempPath(), "fr2test_" & Guid.NewGuid.ToString("N"))
         Directory.CreateDirectory(outDir)
         Return outDir
     End Function
+
+    Private LaidOut As Boolean
+
+    ''' <summary>Once a run, lays out the install folder in the working folder as run.sh does for a
+    ''' user, after removing what earlier runs left: one real folder C:/Hexagon/FlexReport2, and a
+    ''' link relative to the working folder for each other spelling of it and for each name with
+    ''' backslashes of a file in it that the code checks (File.Exists takes such a name as one
+    ''' file). So every spelling reaches the same file, and deleting the file removes it for all.</summary>
+    Public Sub LayOutInstallFolder()
+        If LaidOut Then Exit Sub
+        LaidOut = True
+        Process.Start("rm", "-rf C: c:").WaitForExit()
+        Directory.CreateDirectory("C:/Hexagon/FlexReport2")
+        For Each link As String In {"C: c:", "Hexagon C:/hexagon", "Hexagon C:/AppVendor", "Hexagon C:/appvendor", "Hexagon C:/Example",
+                                    "FlexReport2 C:/Hexagon/Flexreport2", "FlexReport2 C:/Hexagon/flexreport2",
+                                    "C:/Hexagon/FlexReport2/Klingelnberg_ref.txt ""C:\Hexagon\Flexreport2\Klingelnberg_ref.txt"""}
+            Process.Start("ln", "-sfn " & link).WaitForExit()
+        Next
+        For Each name As String In {ExchangeFile, "c:\AppVendor\FlexReport2\flexreport2.txt", "c:\Example\FlexReport2\flexreport2.txt"}
+            Process.Start("ln", "-sfn C:/Hexagon/FlexReport2/flexreport2.txt """ & name & """").WaitForExit()
+        Next
+    End Sub
 
     ''' <summary>Calls modMain.main(args); the main window, when it opens, goes to onMain.</summary>
     Public Sub RunMain(ByVal args() As String, Optional ByVal onMain As Action(Of frmMain) = Nothing)
