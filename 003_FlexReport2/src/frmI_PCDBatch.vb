@@ -63,8 +63,12 @@ Public Class frmI_PCDBatch
                 myDims.ApplyDictionary(i - 1, My.Application.Info.DirectoryPath & "\AxesDict.xml")
             End If
             mfrmMain.SaveInspections(My.Application.Info.DirectoryPath & "\Inspections.xml")
-            mfrmMain.UpdateStatusBar(0)
-            myDims.ToDataSet(0, mfrmMain.DataSetView, CInt(AppSettings.GetSetting("ViewDecimals")), CInt(AppSettings.GetSetting("AnglesVisualization")))
+            ' The main window's grids are bound to DataSetView: it and the status bar are updated on
+            ' the window's own thread, so a repaint never meets rows being replaced here.
+            mfrmMain.Invoke(Sub()
+                                mfrmMain.UpdateStatusBar(0)
+                                myDims.ToDataSet(0, mfrmMain.DataSetView, CInt(AppSettings.GetSetting("ViewDecimals")), CInt(AppSettings.GetSetting("AnglesVisualization")))
+                            End Sub)
             Me.Button2.Text = "Progress : " & CInt(100 * i / DataSet1.Tables(0).Rows.Count) & " %"
         Next Row
 
