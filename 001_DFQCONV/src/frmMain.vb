@@ -172,12 +172,12 @@ Public Class frmMain
                                 ' share its name with "hdr.txt" swapped. For example, P1_hdr.txt
                                 ' gives P1_fet.txt and P1_chr.txt. Each move has its own Try, so a
                                 ' missing companion does not stop the others.
-                                My.Computer.FileSystem.MoveFile(el.Replace("hdr.txt", "fet.txt"), AppSettings.GetSetting("FolderMoveTo") & "\" & My.Computer.FileSystem.GetName(el.Replace("hdr.txt", "fet.txt")), True)
+                                My.Computer.FileSystem.MoveFile(Strings.Replace(el, "hdr.txt", "fet.txt", Compare:=CompareMethod.Text), AppSettings.GetSetting("FolderMoveTo") & "\" & My.Computer.FileSystem.GetName(Strings.Replace(el, "hdr.txt", "fet.txt", Compare:=CompareMethod.Text)), True)
                             Catch ex As Exception
 
                             End Try
                             Try
-                                My.Computer.FileSystem.MoveFile(el.Replace("hdr.txt", "chr.txt"), AppSettings.GetSetting("FolderMoveTo") & "\" & My.Computer.FileSystem.GetName(el.Replace("hdr.txt", "chr.txt")), True)
+                                My.Computer.FileSystem.MoveFile(Strings.Replace(el, "hdr.txt", "chr.txt", Compare:=CompareMethod.Text), AppSettings.GetSetting("FolderMoveTo") & "\" & My.Computer.FileSystem.GetName(Strings.Replace(el, "hdr.txt", "chr.txt", Compare:=CompareMethod.Text)), True)
                             Catch ex As Exception
 
                             End Try
