@@ -140,6 +140,7 @@ Public Class SQLInterfacS
             Exit Function
         End Try
         Try
+            If con.State <> ConnectionState.Closed Then con.Close()
             con.ConnectionString = mConnString
             con.Open()
         Catch Ex As SqlException
@@ -308,7 +309,8 @@ Public Class SQLInterfacS
         DefCmd.Parameters.AddWithValue("@CH_Family", Str)
         Dim ms As New System.IO.MemoryStream()
         BMP.Save(ms, myImageCodecInfo, myEncoder1Parameters)
-        Dim photo As Byte() = ms.GetBuffer
+        BMP.Dispose()
+        Dim photo As Byte() = ms.ToArray
         ' The image parameter is typed explicitly as SqlDbType.Image rather than inferred from the
         ' byte array.
         Dim p1 As New SqlParameter("@CH_FamilyImg", SqlDbType.Image)
@@ -343,7 +345,8 @@ Public Class SQLInterfacS
         DefCmd.Connection = con
         Dim ms As New System.IO.MemoryStream()
         BMP.Save(ms, myImageCodecInfo, myEncoder1Parameters)
-        Dim photo As Byte() = ms.GetBuffer
+        BMP.Dispose()
+        Dim photo As Byte() = ms.ToArray
         Dim p1 As New SqlParameter("@CH_PartImg", SqlDbType.Image)
         p1.Value = photo
         DefCmd.Parameters.Add(p1)
@@ -407,7 +410,8 @@ Public Class SQLInterfacS
         DefCmd.Connection = con
         Dim ms As New System.IO.MemoryStream()
         BMP.Save(ms, myImageCodecInfo, myEncoder1Parameters)
-        Dim photo As Byte() = ms.GetBuffer
+        BMP.Dispose()
+        Dim photo As Byte() = ms.ToArray
         Dim p1 As New SqlParameter("@CH_programImg1", SqlDbType.Image)
         p1.Value = photo
         DefCmd.Parameters.Add(p1)
@@ -417,7 +421,8 @@ Public Class SQLInterfacS
         ms.Close()
         ms = New System.IO.MemoryStream()
         BMP1.Save(ms, myImageCodecInfo1, myEncoder1Parameters1)
-        Dim photo1 As Byte() = ms.GetBuffer
+        BMP1.Dispose()
+        Dim photo1 As Byte() = ms.ToArray
         Dim p11 As New SqlParameter("@CH_programImg2", SqlDbType.Image)
         p11.Value = photo1
         DefCmd.Parameters.Add(p11)
@@ -451,6 +456,7 @@ Public Class SQLInterfacS
             Cm.CommandType = CommandType.Text
             SQLSelect = Cm.ExecuteReader
         Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical)
             SQLSelect = Nothing
         End Try
     End Function
@@ -473,7 +479,8 @@ Public Class SQLInterfacS
         If Lc Is Nothing Then
             Close()
             MsgBox("Read error from DB. DB not intialized?", MsgBoxStyle.Critical)
-            ' A failed read is shown to the user, but the method still returns True.
+            ' A failed read is shown to the user. True is still returned, so the caller can go on to
+            ' create the tables (InitSQLTables).
             Return True
         End If
 
@@ -511,7 +518,7 @@ Public Class SQLInterfacS
         Return True
 L0:
         MsgBox(Err.Description)
-        Lc.Close()
+        If Lc IsNot Nothing Then Lc.Close()
         Close()
         Return False
     End Function
@@ -573,11 +580,11 @@ L0:
         Connect()
         Sql = "SELECT * FROM Inspections"
         Lc = SQLSelect(Sql)
-        ' A missing table is reported to the user, but the method still returns True.
+        ' A missing table is reported to the user and the method returns False.
         If Lc Is Nothing Then
             Close()
             MsgBox("Tabella Inspections missing!", MsgBoxStyle.Critical)
-            Return True
+            Return False
         End If
         ' ID stays 0 when Inspections is empty, so the first saved inspection gets 1.
         ID = 0
@@ -659,7 +666,7 @@ L0:
         Return True
 L0:
         MsgBox(Err.Description)
-        Lc.Close()
+        If Lc IsNot Nothing Then Lc.Close()
         Close()
         Return False
     End Function
