@@ -17,10 +17,6 @@ Partial Public Class clsInspections
         myInsp.InspDate = Now
         myInsp.InspId = InspID
 
-        ' The inspection is listed before any file is read, so a missing file or a parse error
-        ' leaves it in place with only the trace fields added so far.
-        mInspections.Add(myInsp)
-
         'TraceField PartName
         Dim myTF As New clsTraceField
         myTF.KField = ""
@@ -58,8 +54,8 @@ Partial Public Class clsInspections
             Dim myPHnodes As XmlNodeList = myDocPH.SelectNodes("/Root/Page/Shapes/FrameShapeCollection")
 
             ' The fixed child indexes follow one report layout. If the layout differs, Item
-            ' returns Nothing and the next ChildNodes access throws, ending the load with the
-            ' inspection already in the list.
+            ' returns Nothing and the next ChildNodes access throws, ending the load before the
+            ' inspection is listed.
             Dim myNomNode As XmlNode = myPHnodes(0).ChildNodes.Item(16).ChildNodes.Item(7).ChildNodes.Item(0).ChildNodes.Item(5)
             Dim KDim1 As String = GetValueFrom(myNomNode, 0, 0)
             Dim ValDim1 As String = GetValueFrom(myNomNode, 0, 2)
@@ -289,6 +285,7 @@ Partial Public Class clsInspections
         End If
 
 
+        mInspections.Add(myInsp)
     End Function
 
     Private Function GetValueFrom(ByVal m_node As XmlNode, ByVal mRow As Integer, ByVal mCol As Integer) As String
@@ -300,14 +297,13 @@ Partial Public Class clsInspections
             Dim iCol As String = m_node2.Attributes.GetNamedItem("Col").Value
             If mRow = CInt(iRow) And mCol = CInt(iCol) Then
                 '//Text string position
-                If m_node2.FirstChild Is Nothing Then Return "999"
-                ' A cell found without the nested text path yields "999", which passes IsNumeric,
-                ' so AddGearDim records it as a measured value of 999 / Divider instead of
-                ' skipping it. Nothing is returned only when no child has the requested Row and
-                ' Col.
-                If m_node2.FirstChild.FirstChild Is Nothing Then Return "999"
-                If m_node2.FirstChild.FirstChild.FirstChild Is Nothing Then Return "999"
-                If m_node2.FirstChild.FirstChild.FirstChild.FirstChild Is Nothing Then Return "999"
+                If m_node2.FirstChild Is Nothing Then Return ""
+                ' A cell found without the nested text path yields an empty string, which fails
+                ' IsNumeric, so AddGearDim skips it. Nothing is returned only when no child has
+                ' the requested Row and Col.
+                If m_node2.FirstChild.FirstChild Is Nothing Then Return ""
+                If m_node2.FirstChild.FirstChild.FirstChild Is Nothing Then Return ""
+                If m_node2.FirstChild.FirstChild.FirstChild.FirstChild Is Nothing Then Return ""
 
                 Try
                     Dim m_textField As XmlNode = m_node2.FirstChild.FirstChild.FirstChild.FirstChild
@@ -316,7 +312,7 @@ Partial Public Class clsInspections
                     Dim iValue As String = m_textField.ChildNodes.Item(1).Attributes.GetNamedItem("Value").Value
                     Return iValue
                 Catch ex As Exception
-                    Return "999"
+                    Return ""
                 End Try
 
             End If
@@ -353,10 +349,6 @@ Partial Public Class clsInspections
         myInsp.InspDate = Now
         myInsp.InspId = InspID
 
-        ' Listed before the file checks, so a False return still leaves an empty inspection in the
-        ' list.
-        mInspections.Add(myInsp)
-
         Dim filename_header As String = FN
         ' The whole path is upper-cased before "HDR.TXT" becomes "CHR.TXT", so "c:\in\p_hdr.txt"
         ' gives "C:\IN\P_CHR.TXT". A name without "HDR.TXT" points both reads at the same file.
@@ -371,6 +363,8 @@ Partial Public Class clsInspections
             MsgBox("File " & filename_chars & " does not exists!", MsgBoxStyle.Critical)
             Return False
         End If
+
+        mInspections.Add(myInsp)
 
         Dim HdrColumns_Vec As String() = HdrColumns.Split("|")
         Dim HdrTFNames_Vec As String() = HdrTFNames.Split("|")

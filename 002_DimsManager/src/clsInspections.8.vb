@@ -2,8 +2,8 @@
 ''' The loaders of the machine files that the converter reads, and the two calls that drive the
 ''' measuring host (LoadInspectionFromPCD, LoadPP). Each loader fills clsInspection, clsTraceField
 ''' and clsDimension as LoadCalypso does, so CreateDFQ and the other outputs work on the result.
-''' A missing file is reported with a message box and gives False, with the (empty) inspection
-''' already listed, as LoadCalypso does.
+''' A missing file is reported with a message box and gives False, with no inspection listed,
+''' as LoadCalypso does.
 ''' </summary>
 Partial Public Class clsInspections
 
@@ -16,8 +16,8 @@ Partial Public Class clsInspections
     ''' the same position. The file has no criticity, so Criteria and TolUsage change nothing.
     ''' </summary>
     Public Function LoadQDS(ByVal InspID As String, ByVal FileName As String, ByVal TFDescriptors As String, ByVal TFNames As String, ByVal TFKFields As String, Optional ByVal Criteria As String = "", Optional ByVal TolUsage As Double = 0.0) As Boolean
-        Dim myInsp As clsInspection = NewLoaderInspection(InspID)
         If Not LoaderFileExists(FileName) Then Return False
+        Dim myInsp As clsInspection = NewLoaderInspection(InspID)
 
         Dim Desc_Vec As String() = TFDescriptors.Split("|")
         Dim Names_Vec As String() = TFNames.Split("|")
@@ -61,8 +61,8 @@ Partial Public Class clsInspections
     ''' MoveFilesFolder is not used, as in LoadCalypso.
     ''' </summary>
     Public Function LoadMetrolog(ByVal InspID As String, ByVal FileName As String, ByVal MoveFilesFolder As String, ByVal HdrLines As String, ByVal HdrTFNames As String, ByVal HdrKFields As String, ByVal ChrColumns As String, ByVal ChrTFNames As String, ByVal ChrKFields As String, ByVal HdrDateTime As String, ByVal ChrStartLine As String) As Boolean
-        Dim myInsp As clsInspection = NewLoaderInspection(InspID)
         If Not LoaderFileExists(FileName) Then Return False
+        Dim myInsp As clsInspection = NewLoaderInspection(InspID)
 
         Dim Lines As String() = ReadLoaderLines(FileName)
         Dim HdrLines_Vec As String() = HdrLines.Split("|")
@@ -110,8 +110,8 @@ Partial Public Class clsInspections
     ''' takes it from its axis. A file that does not read is reported and gives False.
     ''' </summary>
     Public Function LoadXML01(ByVal InspID As String, ByVal FileName As String) As Boolean
-        Dim myInsp As clsInspection = NewLoaderInspection(InspID)
         If Not LoaderFileExists(FileName) Then Return False
+        Dim myInsp As clsInspection = NewLoaderInspection(InspID)
 
         Dim myFile As clsInspection
         Try
@@ -141,10 +141,7 @@ Partial Public Class clsInspections
     ''' field is not a number is skipped). The runs get the ids InspID, InspID+1, ...
     ''' </summary>
     Public Function LoadOGPTXT(ByVal InspID As String, ByVal FileName As String) As Boolean
-        If Not My.Computer.FileSystem.FileExists(FileName) Then
-            NewLoaderInspection(InspID)
-            Return LoaderFileExists(FileName)
-        End If
+        If Not LoaderFileExists(FileName) Then Return False
 
         Dim myInsp As clsInspection = Nothing
         Dim n As Integer = 0
@@ -169,8 +166,8 @@ Partial Public Class clsInspections
     ''' comments) are skipped.
     ''' </summary>
     Public Function LoadCNCSiemens(ByVal InspID As String, ByVal FileName As String) As Boolean
-        Dim myInsp As clsInspection = NewLoaderInspection(InspID)
         If Not LoaderFileExists(FileName) Then Return False
+        Dim myInsp As clsInspection = NewLoaderInspection(InspID)
 
         AddLoaderDateFields(myInsp, Now)
         For Each line As String In ReadLoaderLines(FileName)
@@ -201,8 +198,8 @@ Partial Public Class clsInspections
     ''' without tolerances. Lot, part number and operator of the dialog become K0006, K1001, K0008.
     ''' </summary>
     Public Function LoadCSVRGH(ByVal InspID As String, ByVal FileName As String, ByVal Lot As String, ByVal PartNumber As String, ByVal OperatorName As String) As Boolean
-        Dim myInsp As clsInspection = NewLoaderInspection(InspID)
         If Not LoaderFileExists(FileName) Then Return False
+        Dim myInsp As clsInspection = NewLoaderInspection(InspID)
 
         myInsp.TraceFields.Add(NewLoaderTF("Lot", "K0006", Lot))
         myInsp.TraceFields.Add(NewLoaderTF("Part Number", "K1001", PartNumber))
@@ -256,10 +253,7 @@ Partial Public Class clsInspections
     ''' tolerances; without one it has none. Separator ";" or ",", as the headings line shows.
     ''' </summary>
     Private Function LoadPartRows(ByVal InspID As String, ByVal FileName As String, ByVal Legend As String, ByVal LegendQDAS As String, ByVal RefFile As String) As Boolean
-        If Not My.Computer.FileSystem.FileExists(FileName) Then
-            NewLoaderInspection(InspID)
-            Return LoaderFileExists(FileName)
-        End If
+        If Not LoaderFileExists(FileName) Then Return False
 
         Dim Legend_Vec As String() = Legend.Split("|")
         Dim LegendQDAS_Vec As String() = LegendQDAS.Split("|")
@@ -309,7 +303,7 @@ Partial Public Class clsInspections
     End Function
 
     ''' <summary>
-    ''' A new inspection dated now, listed before its file is read (as LoadCalypso does).
+    ''' A new inspection dated now, listed once its file is found (as LoadCalypso does).
     ''' </summary>
     Private Function NewLoaderInspection(ByVal InspID As String) As clsInspection
         Dim myInsp As New clsInspection

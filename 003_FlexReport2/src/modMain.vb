@@ -510,7 +510,7 @@ Module modMain
                     Exit Sub
                 End If
                 myDims.Inspections.Clear()
-                myDims.LoadCalypso("1", MyExcelSrcFile, "", AppSettings.GetSetting("CalypsoHdrColumns"), AppSettings.GetSetting("CalypsoHdrTFNames"), AppSettings.GetSetting("CalypsoHdrKFields"), AppSettings.GetSetting("CalypsoChrColumns"), AppSettings.GetSetting("CalypsoChrTFNames"), AppSettings.GetSetting("CalypsoChrKFields")) 'carica un file DimensionalQualityData
+                If myDims.LoadCalypso("1", MyExcelSrcFile, "", AppSettings.GetSetting("CalypsoHdrColumns"), AppSettings.GetSetting("CalypsoHdrTFNames"), AppSettings.GetSetting("CalypsoHdrKFields"), AppSettings.GetSetting("CalypsoChrColumns"), AppSettings.GetSetting("CalypsoChrTFNames"), AppSettings.GetSetting("CalypsoChrKFields")) = False Then Exit Sub 'carica un file DimensionalQualityData
                 myDims.CalcDev(0)
                 myDims.CalcSL(0)
                 myDims.CalcOOT(0)

@@ -12,6 +12,10 @@ Public Class LoadersTests
             Assert.False(dims.LoadMetrolog("1", "none.txt", "", "", "", "", "2|3|5|6|7|4|8", "", "", "", "1"))
         End Using
         Assert.Equal({"File none.txt does not exists!"}, Messages)
-        Assert.Single(dims.Inspections)
+        Assert.Empty(dims.Inspections)
+        Using MessageBoxCloser()
+            Assert.False(dims.LoadCalypso("1", "none_hdr.txt", "", "", "", "", "", "", ""))
+        End Using
+        Assert.Empty(dims.Inspections)
     End Sub
 End Class

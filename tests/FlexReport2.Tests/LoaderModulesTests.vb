@@ -133,7 +133,8 @@ Public Class LoaderModulesTests
             frames(i) = GearFrame("0", "10", "-", "1", "10", "-", "2", "10", "-")
         Next
         frames(16) = GearFrame("0", "0", "Part", "0", "2", "GEAR-9")
-        frames(18) = GearFrame("0", "10", "±12", "0", "7", "5", "1", "10", "20", "2", "10", "10")
+        ' with an empty cell (no text inside) for fHa_L_2, which gives no dimension
+        frames(18) = GearFrame("0", "10", "±12", "0", "7", "5", "1", "10", "20", "2", "10", "10").Replace("<T>", "<T><C Row=""0"" Col=""5""/>")
         Dim src As String = Path.Combine(outDir, "ph.xml")
         File.WriteAllText(src, "<Root><Page><Shapes><FrameShapeCollection>" & String.Concat(frames) & "</FrameShapeCollection></Shapes></Page></Root>")
         Dim qds As String = Path.Combine(outDir, "gear.txt")
@@ -145,6 +146,7 @@ Public Class LoaderModulesTests
         Dim lines As String() = File.ReadAllLines(qds)
         Assert.Contains("$ELE (NAM =fHa_L_1,TYP=EVA, FLD = ($S,$A,$B,$C,$D,$f,$v,$G,$Z,$K,$o))", lines)
         Assert.StartsWith("'X              ',      0.0000,      0.0120,     -0.0120,      0.0050,", lines(1))
+        Assert.DoesNotContain(lines, Function(l) l.Contains("fHa_L_2"))
     End Sub
 
     <Fact>
