@@ -411,7 +411,7 @@ begin:
                                         osh.Cells(r0, i1).Style.HorizontalAlignment = OfficeOpenXml.Style.ExcelHorizontalAlignment.Right
                                     Else
                                         If ER.RoundNumbers Then
-                                            osh.Cells(r0, i1).Value = CDbl(dimension.GraphString).ToString("0." & New String("0", dec))
+                                            osh.Cells(r0, i1).Value = CDbl(CDbl(dimension.GraphString).ToString("0." & New String("0", dec)))
                                         Else
                                             osh.Cells(r0, i1).Value = CDbl(dimension.GraphString)
                                         End If
@@ -514,6 +514,7 @@ begin:
                         ' returns without saving.
                         If found1 >= 10000 Then
                             MsgBox("Search too far!", MsgBoxStyle.Critical)
+                            pack.Dispose()
                             Return False
                         End If
                         nc1 += 1
@@ -603,10 +604,11 @@ begin:
                     wsSum1.Cells(nr1 - 1, c0 - 1).Value = "LT"
                     a = ""
                     For Each d As clsDimension In inspection.Dimensions
-                        If a <> d.Axis Then
+                        If a <> d.Name Then
                             ' Rows 1-5 are the same rows as nr1-5 to nr1-1 only because the
                             ' anchor is F6.
                             wsSum1.Cells(1, c0).Value = d.Name
+                            a = d.Name
                         End If
                         wsSum1.Cells(2, c0).Value = d.Axis
                         If ER.RoundNumbers Then
@@ -635,6 +637,7 @@ begin:
                         found1 += 1
                         If found1 >= 10000 Then
                             MsgBox("Search too far!", MsgBoxStyle.Critical)
+                            pack.Dispose()
                             Return False
                         End If
                         nr1 += 1
@@ -689,6 +692,7 @@ nxtinsp:
         ' The file is written only if at least one output is enabled in the rules.
         If ER.CreateSingle Or ER.CreateCumulative Then pack.Save()
         Debug.Print("Created...." & Format(Now, "mm:ss:nn"))
+        pack.Dispose()
         Return True
     End Function
 
