@@ -32,7 +32,7 @@ Partial Public Class clsInspections
         Dim Count As Integer
         Dim Temp As String
         Dim M As Integer
-        Dim n1, l1, p1 As Integer
+        Dim n1, l1, p1, r1 As Integer
         Dim CnID As Integer
         Dim L, S, S1, Criticity, RefText As String
         Dim DimNom, DimPlus, DimBonus, DimMinus, DimXNom, DimXMim As Double
@@ -429,26 +429,26 @@ Partial Public Class clsInspections
                             ' - B)". At most 100 references are read.
                             If RefPatternMode = 0 Then
                                 S = S1
-                                l1 = 1
+                                r1 = 1
                                 Do
-                                    L = Cmd.GetTextEx(1126, l1, "SEG=" & p1)
+                                    L = Cmd.GetTextEx(1126, r1, "SEG=" & p1)
                                     L = Trim(L)
                                     If L = "" Then Exit Do
                                     S = S & "-" & L
-                                    l1 += 1
-                                Loop Until l1 > 100
+                                    r1 += 1
+                                Loop Until r1 > 100
                             End If
                             If RefPatternMode = 1 Then
                                 S = S1
                                 RefText = ""
-                                l1 = 1
+                                r1 = 1
                                 Do
-                                    L = Cmd.GetTextEx(1126, l1, "SEG=" & p1)
+                                    L = Cmd.GetTextEx(1126, r1, "SEG=" & p1)
                                     L = Trim(L)
                                     If L = "" Then Exit Do
                                     RefText = RefText & L & " - "
-                                    l1 += 1
-                                Loop Until l1 > 100
+                                    r1 += 1
+                                Loop Until r1 > 100
                                 If RefText <> "" Then
                                     ' The Left call removes the trailing " - " (three characters)
                                     ' before the references are wrapped in parentheses.
@@ -549,26 +549,26 @@ Partial Public Class clsInspections
 
                             If RefPatternMode = 0 Then
                                 S = S1
-                                l1 = 1
+                                r1 = 1
                                 Do
-                                    L = Cmd.GetTextEx(1126, l1, "SEG=" & p1)
+                                    L = Cmd.GetTextEx(1126, r1, "SEG=" & p1)
                                     L = Trim(L)
                                     If L = "" Then Exit Do
                                     S = S & "-" & L
-                                    l1 += 1
-                                Loop Until l1 > 100
+                                    r1 += 1
+                                Loop Until r1 > 100
                             End If
                             If RefPatternMode = 1 Then
                                 S = S1
                                 RefText = ""
-                                l1 = 1
+                                r1 = 1
                                 Do
-                                    L = Cmd.GetTextEx(1126, l1, "SEG=" & p1)
+                                    L = Cmd.GetTextEx(1126, r1, "SEG=" & p1)
                                     L = Trim(L)
                                     If L = "" Then Exit Do
                                     RefText = RefText & L & " - "
-                                    l1 += 1
-                                Loop Until l1 > 100
+                                    r1 += 1
+                                Loop Until r1 > 100
                                 If RefText <> "" Then
                                     RefText = " (" & Left(RefText, Len(RefText) - 3) & ")"
                                 End If
@@ -728,7 +728,7 @@ Partial Public Class clsInspections
                         If Cmd.GetText(645, n1) <> "" Then
                             DimXNom = Format(CDbl(Cmd.GetFieldValue(647, VAL1)), "0.000000")
                             DimXMim = Format(CDbl(Cmd.GetFieldValue(648, VAL1)), "0.000000")
-                            DimMinus = Format(CDbl(Cmd.GetFieldValue(649, VAL1)), "0.000000")
+                            DimMinus = Format(CDbl(Cmd.GetFieldValue(649, VAL1)) * SignConvention, "0.000000")
                             DimNom = Format(CDbl(Cmd.GetFieldValue(646, VAL1)), "0.000000")
                             DimPlus = Format(CDbl(Cmd.GetFieldValue(769, VAL1)), "0.000000")
                             DimBonus = Format(CDbl(Cmd.GetFieldValue(768, VAL1)), "0.000000")
@@ -906,9 +906,9 @@ Partial Public Class clsInspections
 
                             If IsFreeSTMode Then
                                 If Not OutputSizeStyleDF Then iSelUsed -= 1
-                                DimSuccess = AddDim(DimPrefix, S & " /" & Cmd.GetText(326, 0), Temp & "-MAX PER UNIT", DimCmdType, "0", DimXNom, DimXMim / 2, "0", -DimXMim / 2, CnID, AssignCriticity(), DimComment, OutputMode, 0, 0)
+                                DimSuccess = AddDim(DimPrefix, S & " /" & Cmd.GetText(326, 0), Temp & "-MAX PER UNIT", DimCmdType, "0", DimBonus, DimXMim / 2, "0", -DimXMim / 2, CnID, AssignCriticity(), DimComment, OutputMode, 0, 0)
                                 If Not OutputSizeStyleDF Then iSelUsed -= 1
-                                DimSuccess = AddDim(DimPrefix, S & " /" & Cmd.GetText(326, 0), Temp & "-MIN PER UNIT", DimCmdType, "0", DimXNom, DimXMim / 2, "0", -DimXMim / 2, CnID, AssignCriticity(), DimComment, OutputMode, 0, 0)
+                                DimSuccess = AddDim(DimPrefix, S & " /" & Cmd.GetText(326, 0), Temp & "-MIN PER UNIT", DimCmdType, "0", DimPlus, DimXMim / 2, "0", -DimXMim / 2, CnID, AssignCriticity(), DimComment, OutputMode, 0, 0)
                             End If
 
                         Else
@@ -1026,6 +1026,7 @@ Partial Public Class clsInspections
                     MinTPCount = 0
                     TPCount = 0
                     CompCount = 0
+                    Count1 = 0
                     Criticity = Cmd.GetText(3, 1)
 
                     For n1 = 1 To 1000

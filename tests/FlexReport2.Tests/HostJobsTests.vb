@@ -61,10 +61,29 @@ Public Class HostJobsTests
         File.Delete(Active)
     End Sub
 
+    ' A feature control frame with condition 11 and its feature's size (DF), whose lower
+    ' tolerance 0.02 is shown positive.
+    Private Shared ReadOnly SizeFrame As String() = {
+        "Command;184;FCF2;True;False",
+        "Toggle;165;0;1",
+        "Toggle;708;0;11",
+        "Text;3;1;CIR3",
+        "Value;708;0;POS",
+        "Value;688;1;0.03",
+        "Value;693;1;0.1",
+        "Value;658;1;0",
+        "Text;645;1;DF",
+        "Value;646;1;12",
+        "Value;647;1;11.99",
+        "Value;648;1;0.05",
+        "Value;649;1;0.02",
+        "Value;769;1;11.99",
+        "Value;768;1;11.99"}
+
     <Fact>
     Public Sub PcdToFlrWritesTheDimensionsOfTheActivePartProgram()
         Dim outDir As String = Prepare(Exchange)
-        Dim prg As String = Open(outDir, Program)
+        Dim prg As String = Open(outDir, Program.Concat(SizeFrame).ToArray)
         RunMain({"/PCD->FLR", "/PATH=" & outDir, "/FILE=shaft.flr"})
         Assert.Empty(Messages)
         ' the comment command's trace field comes fourth; the unmarked DIA2 gives no row
@@ -76,6 +95,8 @@ Public Class HostJobsTests
                       "          ,FCF1,0,POS,0,0.12,0,0.03,2,0",
                       "          ,FCF1,0,X,10,0,0,10.01,2,2",
                       "          ,FCF1,0,Y,5,0,0,4.995,2,2",
+                      "          ,FCF2,0,POS,0,0.1,0,0.03,0,0",
+                      "          ,FCF2,0,DF,12,0.05,-0.02,11.99,0,0",
                       "$END$"}, flr.Skip(Array.IndexOf(flr, "$END$") + 1))
     End Sub
 
