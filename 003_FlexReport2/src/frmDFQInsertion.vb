@@ -56,10 +56,10 @@ Public Class frmDFQInsertion
         MeasDataGridView.Columns(0).Visible = False
         MeasDataGridView.Columns(1).Visible = False
 
-        ' RefreshTools may already have set ToolType through the combo's selection event. The next
-        ' line resets it, so the form starts in manual mode.
-        RefreshTools()
+        ' The form starts in manual mode. RefreshTools then sets ToolType through the combo's
+        ' selection event when a tool is selected.
         ToolType = "Manual"
+        RefreshTools()
 
         Timer1.Interval = 150
         Timer1.Start()
@@ -428,8 +428,8 @@ Public Class frmDFQInsertion
     Private Sub DrawChart(ByVal g As Graphics, ByVal pw As Single, ByVal ph As Single)
         If FeaturesGridView(9, FeaturesGridView.CurrentRow.Index).Value = False Then
             g.Clear(Color.White)
-            g.DrawLine(New Pen(Brushes.Blue, 1), 0, ph / 4, pw, ph / 4)
-            g.DrawLine(New Pen(Brushes.Blue, 1), 0, 3 * ph / 4, pw, 3 * ph / 4)
+            g.DrawLine(Pens.Blue, 0, ph / 4, pw, ph / 4)
+            g.DrawLine(Pens.Blue, 0, 3 * ph / 4, pw, 3 * ph / 4)
 
             Dim xx As Single = 0
             ' Each measurement row has its own equal-width slot, so empty readings leave gaps in
@@ -450,9 +450,9 @@ Public Class frmDFQInsertion
                         ' thin bar.
                         If ff = 0 Then ff = 0.03
                         If Math.Abs(ff) > 1 Then
-                            g.FillRectangle(New System.Drawing.SolidBrush(Color.Red), xx, ph * 0.75F - ff * (ph / 2), ww, ff * (ph / 2))
+                            g.FillRectangle(Brushes.Red, xx, ph * 0.75F - ff * (ph / 2), ww, ff * (ph / 2))
                         Else
-                            g.FillRectangle(New System.Drawing.SolidBrush(Color.Green), xx, ph * 0.75F - ff * (ph / 2), ww, ff * (ph / 2))
+                            g.FillRectangle(Brushes.Green, xx, ph * 0.75F - ff * (ph / 2), ww, ff * (ph / 2))
                         End If
                     Else
                         ' Maps the tolerance midpoint to 0 and each limit to ±1, drawn from the
@@ -463,15 +463,15 @@ Public Class frmDFQInsertion
                         If ff = 0 Then ff = +0.03
                         If Math.Abs(ff) > 1 Then
                             If ff > 0 Then
-                                g.FillRectangle(New System.Drawing.SolidBrush(Color.Red), xx, ph / 2 - ff * (ph / 4), ww, ff * (ph / 4))
+                                g.FillRectangle(Brushes.Red, xx, ph / 2 - ff * (ph / 4), ww, ff * (ph / 4))
                             Else
-                                g.FillRectangle(New System.Drawing.SolidBrush(Color.Red), xx, ph / 2, ww, -ff * (ph / 4))
+                                g.FillRectangle(Brushes.Red, xx, ph / 2, ww, -ff * (ph / 4))
                             End If
                         Else
                             If ff > 0 Then
-                                g.FillRectangle(New System.Drawing.SolidBrush(Color.Green), xx, ph / 2 - ff * (ph / 4), ww, ff * (ph / 4))
+                                g.FillRectangle(Brushes.Green, xx, ph / 2 - ff * (ph / 4), ww, ff * (ph / 4))
                             Else
-                                g.FillRectangle(New System.Drawing.SolidBrush(Color.Green), xx, ph / 2, ww, -ff * (ph / 4))
+                                g.FillRectangle(Brushes.Green, xx, ph / 2, ww, -ff * (ph / 4))
                             End If
                         End If
                     End If
@@ -481,16 +481,16 @@ Public Class frmDFQInsertion
         Else
             ' Attribute chart: OK bars rise above the midline and KO bars hang below it.
             g.Clear(Color.White)
-            g.DrawLine(New Pen(Brushes.Black, 1), 0, ph / 2, pw, ph / 2)
+            g.DrawLine(Pens.Black, 0, ph / 2, pw, ph / 2)
 
             Dim xx As Single = 0
             Dim ww As Single = pw / (MeasDataGridView.Rows.Count)
             For Each dr As DataGridViewRow In MeasDataGridView.Rows
                 If dr.Cells(3).Value = "KO" Then
-                    g.FillRectangle(New System.Drawing.SolidBrush(Color.Red), xx, ph / 2, ww, ph / 4)
+                    g.FillRectangle(Brushes.Red, xx, ph / 2, ww, ph / 4)
                 End If
                 If dr.Cells(3).Value = "OK" Then
-                    g.FillRectangle(New System.Drawing.SolidBrush(Color.Green), xx, ph / 4, ww, ph / 4)
+                    g.FillRectangle(Brushes.Green, xx, ph / 4, ww, ph / 4)
                 End If
                 xx += ww
             Next
