@@ -26,9 +26,10 @@ Public Class frmE_FLR
         Dim apici As String
         Dim myForm As frmDFQPCD
 
+        If Trim(comboDst.Text) = "" Then comboDst.Focus() : Exit Sub
         myForm = New frmDFQPCD
         ' Cancelling the option dialog leaves the part program untouched.
-        If myForm.ShowDialog() <> Windows.Forms.DialogResult.OK Then Exit Sub
+        If myForm.ShowDialog() <> Windows.Forms.DialogResult.OK Then myForm.Dispose() : Exit Sub
         If myForm.chkTUS.Checked Then
             tus = myForm.comboTUS.Text
         Else
@@ -40,6 +41,7 @@ Public Class frmE_FLR
         Else
             cri = ""
         End If
+        myForm.Dispose()
 
         ' Each value is wrapped in double quotes so it reaches the command as a quoted string.
         apici = Chr(34)
