@@ -69,6 +69,7 @@ Public Class frmExcel02
         Dim f As New frmDFQPCD()
 
         If f.ShowDialog() <> Windows.Forms.DialogResult.OK Then
+            f.Dispose()
             Exit Sub
         End If
 
@@ -87,6 +88,7 @@ Public Class frmExcel02
         Else
             CRI = ""
         End If
+        f.Dispose()
 
         Dim PC, x2, x3 As Object
         Dim ic As String

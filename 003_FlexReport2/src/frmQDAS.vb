@@ -56,7 +56,7 @@ Public Class frmQDAS
 
         DRes = dfqPcdDialog.ShowDialog
 
-        If DRes <> System.Windows.Forms.DialogResult.OK Then Return
+        If DRes <> System.Windows.Forms.DialogResult.OK Then dfqPcdDialog.Dispose() : Return
 
         Dim Tus As String
         Dim Cri As String
@@ -73,6 +73,7 @@ Public Class frmQDAS
         Else
             Cri = ""
         End If
+        dfqPcdDialog.Dispose()
 
         Dim quot As String
         quot = """"
