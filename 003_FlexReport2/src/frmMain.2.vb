@@ -314,7 +314,8 @@ Partial Public Class frmMain
         ' OldComment and OldFeatName carry across pages, so a comment or feature name already
         ' printed is not repeated when its rows continue on the next page.
         FeatName = ""
-        If PageCounter = 0 Then
+        If RepCounter = 1 Then
+            PageCounter = 1
             OldComment = ""
             OldFeatName = ""
         End If
@@ -355,7 +356,7 @@ Partial Public Class frmMain
 
                     For Each strTxt In str
 
-                        xc = ev.MarginBounds.Left + (ev.MarginBounds.Width * 0.5) - (0.5 * ev.Graphics.MeasureString(strTxt, PrintFont2).Width)
+                        xc = ev.MarginBounds.Left + (ev.MarginBounds.Width * 0.5) - (0.5 * ev.Graphics.MeasureString(strTxt, PrintFontB).Width)
                         ev.Graphics.DrawString(strTxt, PrintFontB, Brushes.Black, xc, yc)
                         yc += LineSpacing
                     Next
@@ -451,6 +452,10 @@ Partial Public Class frmMain
         Else
             ev.HasMorePages = True
         End If
+
+        PrintFont.Dispose()
+        PrintFont2.Dispose()
+        PrintFontB.Dispose()
 
     End Sub
 
