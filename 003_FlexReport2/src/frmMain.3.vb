@@ -7,6 +7,15 @@ Imports System.Management
 Partial Public Class frmMain
     Inherits System.Windows.Forms.Form
 
+    ''' <summary>
+    ''' Draws a symbol (a new Bitmap from My.Resources on each call) and frees it.
+    ''' </summary>
+    Private Sub DrawSymbolImage(ByVal ev As PrintPageEventArgs, ByVal Bmp As Bitmap, ByVal R As Rectangle)
+        Using Bmp
+            ev.Graphics.DrawImage(Bmp, R)
+        End Using
+    End Sub
+
     Private Sub DrawGraphSign(ByVal Str As String, ByVal PrintFont As Font, ByVal xc As Double, ByVal yc As Double, ByVal ev As PrintPageEventArgs)
         ' Trimmed and uppercased once, so every later test is case-insensitive. A Nothing code
         ' throws here.
@@ -28,75 +37,75 @@ Partial Public Class frmMain
         ' Each test stands alone rather than using ElseIf. A code matching two tests draws both
         ' images in the same square, and a code matching none draws nothing.
         If Str = "X" Or Str = "Y" Or Str = "Z" Or Str = "DXY" Or Str = "DYZ" Or Str = "DZX" Or Str = "XY" Or Str = "YZ" Or Str = "ZX" Or Str.StartsWith("DIS") Or Str.ToUpper.StartsWith("SIZE") Then
-            ev.Graphics.DrawImage(Image.FromHbitmap(My.Resources.DIST.GetHbitmap), R)
+            DrawSymbolImage(ev, My.Resources.DIST, R)
         End If
 
         ' "DIS" and "DIAM" share only "DI", so distance and diameter prefixes never both match.
         If Str = "D" Or Str = "D1" Or Str = "D2" Or Str.StartsWith("DF") Or Str = "DM" Or Str.StartsWith("DIAM") Then
-            ev.Graphics.DrawImage(Image.FromHbitmap(My.Resources.D.GetHbitmap), R)
+            DrawSymbolImage(ev, My.Resources.D, R)
         End If
         If Str = "R" Or Str = "RAD" Or Str = "RA" Then
-            ev.Graphics.DrawImage(Image.FromHbitmap(My.Resources.R.GetHbitmap), R)
+            DrawSymbolImage(ev, My.Resources.R, R)
         End If
 
         If Str = "TP" Or Str = "POSITION" Then
-            ev.Graphics.DrawImage(Image.FromHbitmap(My.Resources.TP.GetHbitmap), R)
+            DrawSymbolImage(ev, My.Resources.TP, R)
         End If
         If Str = "RND" Or Str = "RN" Then
-            ev.Graphics.DrawImage(Image.FromHbitmap(My.Resources.RND.GetHbitmap), R)
+            DrawSymbolImage(ev, My.Resources.RND, R)
         End If
         If Str.StartsWith("CONC") Then
-            ev.Graphics.DrawImage(Image.FromHbitmap(My.Resources.CONC.GetHbitmap), R)
+            DrawSymbolImage(ev, My.Resources.CONC, R)
         End If
         If Str.StartsWith("COA") Then
-            ev.Graphics.DrawImage(Image.FromHbitmap(My.Resources.COAX.GetHbitmap), R)
+            DrawSymbolImage(ev, My.Resources.COAX, R)
         End If
         If Str = "STRA" Then
-            ev.Graphics.DrawImage(Image.FromHbitmap(My.Resources.STRA.GetHbitmap), R)
+            DrawSymbolImage(ev, My.Resources.STRA, R)
         End If
         If Str = "ANG" Then
-            ev.Graphics.DrawImage(Image.FromHbitmap(My.Resources.ANG.GetHbitmap), R)
+            DrawSymbolImage(ev, My.Resources.ANG, R)
         End If
         ' Contains, not StartsWith, so "ANGLE" anywhere in the code selects the angle image.
         If Str = "A" Or Str.Contains("ANGLE") Then
-            ev.Graphics.DrawImage(Image.FromHbitmap(My.Resources.ANG.GetHbitmap), R)
+            DrawSymbolImage(ev, My.Resources.ANG, R)
         End If
         If Str = "A/2" Then
-            ev.Graphics.DrawImage(Image.FromHbitmap(My.Resources.ANG.GetHbitmap), R)
+            DrawSymbolImage(ev, My.Resources.ANG, R)
         End If
 
         If Str = "ANGR" Then
-            ev.Graphics.DrawImage(Image.FromHbitmap(My.Resources.ANGR.GetHbitmap), R)
+            DrawSymbolImage(ev, My.Resources.ANGR, R)
         End If
         If Str = "PROF" Or Str = "FORM" Or Str.ToUpper = "MINMAX" Then
-            ev.Graphics.DrawImage(Image.FromHbitmap(My.Resources.PROF.GetHbitmap), R)
+            DrawSymbolImage(ev, My.Resources.PROF, R)
         End If
         If Str.StartsWith("CYL") Or Str.StartsWith("CIL") Then
-            ev.Graphics.DrawImage(Image.FromHbitmap(My.Resources.CYLTY.GetHbitmap), R)
+            DrawSymbolImage(ev, My.Resources.CYLTY, R)
         End If
         If Str = "RUN" Then
-            ev.Graphics.DrawImage(Image.FromHbitmap(My.Resources.RUN.GetHbitmap), R)
+            DrawSymbolImage(ev, My.Resources.RUN, R)
         End If
         If Str = "RUNTOT" Then
-            ev.Graphics.DrawImage(Image.FromHbitmap(My.Resources.RUNTOT.GetHbitmap), R)
+            DrawSymbolImage(ev, My.Resources.RUNTOT, R)
         End If
         If Str = "FLAT" Then
-            ev.Graphics.DrawImage(Image.FromHbitmap(My.Resources.FLAT.GetHbitmap), R)
+            DrawSymbolImage(ev, My.Resources.FLAT, R)
         End If
         If Str.StartsWith("PERP") Or Str.StartsWith("SQ") Then
-            ev.Graphics.DrawImage(Image.FromHbitmap(My.Resources.PERP.GetHbitmap), R)
+            DrawSymbolImage(ev, My.Resources.PERP, R)
         End If
         If Str.StartsWith("PAR") Then
-            ev.Graphics.DrawImage(Image.FromHbitmap(My.Resources.PAR.GetHbitmap), R)
+            DrawSymbolImage(ev, My.Resources.PAR, R)
         End If
         If Str = "SRF" Then
-            ev.Graphics.DrawImage(Image.FromHbitmap(My.Resources.SRF.GetHbitmap), R)
+            DrawSymbolImage(ev, My.Resources.SRF, R)
         End If
         If Str.StartsWith("SYM") Or Str.StartsWith("SIM") Then
-            ev.Graphics.DrawImage(Image.FromHbitmap(My.Resources.SYM.GetHbitmap), R)
+            DrawSymbolImage(ev, My.Resources.SYM, R)
         End If
         If Str = "T" Or Str = "N.D." Then
-            ev.Graphics.DrawImage(Image.FromHbitmap(My.Resources.NRM.GetHbitmap), R)
+            DrawSymbolImage(ev, My.Resources.NRM, R)
         End If
 
     End Sub
