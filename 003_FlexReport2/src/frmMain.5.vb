@@ -67,7 +67,7 @@ Partial Public Class frmMain
             Dim tFlag02 As Boolean = myDims.Inspections.Count > 250
 
             If tFlag02 = True Then
-                If tRules.CreateSingle = False And tRules.CreateCumulative = True Then
+                If tRules.CreateSingle = True Then
                     MsgBox("Current inspections number : " & myDims.Inspections.Count & vbCrLf & vbCrLf & "Please consider disabling Single report generation as it may signficantly slow down the generation. Summary export by Rows gives maximum performance.", MsgBoxStyle.Information)
                 End If
             End If
