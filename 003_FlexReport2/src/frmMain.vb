@@ -109,8 +109,11 @@ Partial Public Class frmMain
             ' Deserialize throws InvalidOperationException on malformed XML or a root that is not
             ' clsInspections, so the False result covers only a missing file. myDims is replaced
             ' only after a complete read, so a bad file leaves the previous set in place.
-            myDims = CType(reader.Deserialize(file), clsInspections)
-            file.Close()
+            Try
+                myDims = CType(reader.Deserialize(file), clsInspections)
+            Finally
+                file.Close()
+            End Try
 
             UpdateStatusBar(0) 'count inspections
             ' The settings are read as text and converted with CInt, which throws if a setting is
