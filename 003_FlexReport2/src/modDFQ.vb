@@ -94,6 +94,9 @@ Module modDFQ
             K2 = ""
             K5 = ""
             K6 = ""
+            K8 = ""
+            tmpstr = ""
+            tmpBool = False
             Do Until f.EndOfStream
                 sbuf = f.ReadLine
                 ' Runs of up to four spaces become one, so the key and its value are split by a
