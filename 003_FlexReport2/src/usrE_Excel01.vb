@@ -234,8 +234,9 @@ Public Class usrE_Excel01
         comboFilter.SelectedIndex = 0
 
         comboDecimals.Text = DataSet1.Tables(2).Rows(0).Item(1)
+        Dim WrtMode As Integer = CInt(DataSet1.Tables(2).Rows(1).Item(1))
         comboWrtMode.SelectedIndex = 0
-        comboWrtMode.SelectedIndex = CInt(DataSet1.Tables(2).Rows(1).Item(1))
+        comboWrtMode.SelectedIndex = WrtMode
         comboMaxExpand.Text = CInt(DataSet1.Tables(2).Rows(2).Item(1))
         txtModelName.Text = DataSet1.Tables(2).Rows(3).Item(1)
     End Sub
@@ -383,6 +384,7 @@ Public Class usrE_Excel01
     ''' Fills from the row below the last recorded start cell down to the last grid row.
     ''' </summary>
     Private Sub ToolStripMenuItem3_Click(sender As Object, e As EventArgs) Handles ToolStripMenuItem3.Click
+        If InitCol < 0 Then Exit Sub
         For i As Integer = 0 To DataGridView1.RowCount - 1
             If InitRow + i + 1 > DataGridView1.RowCount - 1 Then Exit Sub
             DataGridView1(InitCol, InitRow + i + 1).Value = IncrementVal(InitVal, i + 1)
@@ -418,7 +420,9 @@ Public Class usrE_Excel01
         End If
 
         DataSet1.Tables(2).Rows(1).Item(1) = comboWrtMode.SelectedIndex         'Modalità di scrittura se 0 (in cella) oppure creando nuove righe se 1 (sempre nuove righe)
-        DataSet1.Tables(2).Rows(2).Item(1) = CInt(comboMaxExpand.Text)          'Massima espansione possibile in caso di modalità in cella oppure di nuove righe, almeno uno va inserito
+        If IsNumeric(comboMaxExpand.Text) Then
+            DataSet1.Tables(2).Rows(2).Item(1) = CInt(comboMaxExpand.Text)          'Massima espansione possibile in caso di modalità in cella oppure di nuove righe, almeno uno va inserito
+        End If
         ' WriteXml writes all three tables, overwriting any existing file, and this is the layout
         ' the rules loader reads back.
         DataSet1.WriteXml(NomeFile)
@@ -523,6 +527,7 @@ Public Class usrE_Excel01
     End Sub
 
     Private Sub comboMaxExpand_TextChanged(sender As Object, e As EventArgs) Handles comboMaxExpand.TextChanged
+        If DataSet1.Tables.Count < 3 Then Exit Sub
         If DataSet1.Tables(2).Rows.Count < 3 Then Exit Sub
         If DataSet1.Tables(2).Rows.Count < 2 Then Exit Sub
         If IsNumeric(comboMaxExpand.Text) Then
@@ -541,6 +546,7 @@ Public Class usrE_Excel01
     End Sub
 
     Private Sub txtModelName_TextChanged(sender As Object, e As EventArgs) Handles txtModelName.TextChanged
+        If DataSet1.Tables.Count < 3 Then Exit Sub
         If DataSet1.Tables(2).Rows.Count < 4 Then Exit Sub
         If DataSet1.Tables(2).Rows.Count < 3 Then Exit Sub
         If DataSet1.Tables(2).Rows.Count < 2 Then Exit Sub

@@ -87,6 +87,17 @@ Public Class ExportModesTests
         Assert.Empty(Messages)
         Assert.True(File.Exists(Path.ChangeExtension(prg, ".Excel01.xml")))
         Assert.Equal({"SHAFT-01", "10.012"}, Cells(dst).Where(Function(s) s <> "").ToArray)
+        ' the editor opens a rules file with its own write mode, also while it shows another one
+        Dim rules As New DataSet
+        rules.ReadXml(Path.ChangeExtension(prg, ".Excel01.xml"))
+        rules.Tables(2).Rows(1)(1) = "1"
+        rules.WriteXml(Path.ChangeExtension(prg, ".Excel01.xml"))
+        Using f As New Form, u As New usrE_Excel01
+            f.Controls.Add(u)
+            f.Show()
+            u.butOpen.PerformClick()
+            Assert.Equal(1, u.comboWrtMode.SelectedIndex)
+        End Using
     End Sub
 
     <Fact>
