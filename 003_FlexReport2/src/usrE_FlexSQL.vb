@@ -85,7 +85,7 @@ Public Class usrE_FlexSQL
 
     Private Sub DataGridView1_CellEnter(sender As Object, e As DataGridViewCellEventArgs) Handles DataGridView1.CellEnter
         If DataGridView1.SelectedCells.Count > 0 Then
-            Dim id As Integer = DataGridView1.Rows(DataGridView1.SelectedCells(0).RowIndex).Cells(0).Value
+            Dim id As Integer = DataGridView1.Rows(e.RowIndex).Cells(0).Value
             SQLHelper.GetReportFromSQL(id)
         End If
     End Sub
