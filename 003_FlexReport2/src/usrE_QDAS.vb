@@ -72,7 +72,7 @@ Public Class usrE_QDAS
 
     End Sub
 
-    Private Sub txtDFQDataFormatSuffix_TextChanged(sender As Object, e As EventArgs)
+    Private Sub txtDFQDataFormatSuffix_TextChanged(sender As Object, e As EventArgs) Handles txtDFQDataFormatSuffix.TextChanged
         PreviewFN()
     End Sub
 
