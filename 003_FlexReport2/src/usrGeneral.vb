@@ -102,6 +102,14 @@ Public Class usrGeneral
         If MsgBox("Do you really want to restore ALL settings to the original?", vbYesNo) = vbYes Then
             ResetSettings(AppSettings)
             AppSettings.SaveSettings()
+            chkLoadLastDimensions.Checked = AppSettings.GetSetting("LoadLastDimensions")
+            comboViewDecimals.Text = AppSettings.GetSetting("ViewDecimals")
+            chkPCDMakeInvisbleOnImport.Checked = AppSettings.GetSetting("PCDMakeInvisibleOnImport")
+            chkUseAxesDict.Checked = AppSettings.GetSetting("UseAxesDictionary")
+            txtKeyTF.Text = AppSettings.GetSetting("FLRKeyTF")
+            comboAnglesVisualization.SelectedIndex = AppSettings.GetSetting("AnglesVisualization")
+            comboLang.SelectedIndex = AppSettings.GetSetting("CurrentLang")
+            StrLang()
         End If
     End Sub
 
