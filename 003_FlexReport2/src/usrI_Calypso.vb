@@ -58,17 +58,21 @@ Public Class usrI_Calypso
                 Next
                 Exit Do
             Else
-                ' After the reset the loop reads the three settings again.
-                My.Settings.Reset()
+                ' The three settings go back to their defaults, and the loop reads them again.
+                Dim Defaults As New clsSettingsManager
+                ResetSettings(Defaults)
+                AppSettings.AddSetting("CalypsoHdrColumns", Defaults.GetSetting("CalypsoHdrColumns"))
+                AppSettings.AddSetting("CalypsoHdrTFNames", Defaults.GetSetting("CalypsoHdrTFNames"))
+                AppSettings.AddSetting("CalypsoHdrKFields", Defaults.GetSetting("CalypsoHdrKFields"))
             End If
         Loop
         Dim mChrTFNames As String
         Dim mChrKFields As String
         Dim mChrColumns As String
-        mChrTFNames = AppSettings.GetSetting("CalypsoChrTFNames")
-        mChrKFields = AppSettings.GetSetting("CalypsoChrKFields")
-        mChrColumns = AppSettings.GetSetting("CalypsoChrColumns")
         Do
+            mChrTFNames = AppSettings.GetSetting("CalypsoChrTFNames")
+            mChrKFields = AppSettings.GetSetting("CalypsoChrKFields")
+            mChrColumns = AppSettings.GetSetting("CalypsoChrColumns")
             Dim mkd As String() = New String() {"|"}
             n = mChrTFNames.Split(mkd, StringSplitOptions.None).Length
             x = mChrKFields.Split(mkd, StringSplitOptions.None).Length
@@ -81,7 +85,11 @@ Public Class usrI_Calypso
                 Next
                 Exit Do
             Else
-                My.Settings.Reset()
+                Dim Defaults As New clsSettingsManager
+                ResetSettings(Defaults)
+                AppSettings.AddSetting("CalypsoChrTFNames", Defaults.GetSetting("CalypsoChrTFNames"))
+                AppSettings.AddSetting("CalypsoChrKFields", Defaults.GetSetting("CalypsoChrKFields"))
+                AppSettings.AddSetting("CalypsoChrColumns", Defaults.GetSetting("CalypsoChrColumns"))
             End If
         Loop
 
@@ -118,9 +126,11 @@ Public Class usrI_Calypso
             mHdrKFields &= myrow(2) & "|"
         Next
         ' This drops the trailing separator, so rows "A","B" give "A|B".
-        mHdrColumns = mHdrColumns.Substring(0, mHdrColumns.Length - 1)
-        mHdrTFNames = mHdrTFNames.Substring(0, mHdrTFNames.Length - 1)
-        mHdrKFields = mHdrKFields.Substring(0, mHdrKFields.Length - 1)
+        If mHdrColumns.Length > 0 Then
+            mHdrColumns = mHdrColumns.Substring(0, mHdrColumns.Length - 1)
+            mHdrTFNames = mHdrTFNames.Substring(0, mHdrTFNames.Length - 1)
+            mHdrKFields = mHdrKFields.Substring(0, mHdrKFields.Length - 1)
+        End If
 
         AppSettings.SaveSetting("CalypsoHdrColumns", mHdrColumns)
         AppSettings.SaveSetting("CalypsoHdrTFNames", mHdrTFNames)
