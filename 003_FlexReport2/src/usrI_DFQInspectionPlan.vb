@@ -23,7 +23,7 @@ Public Class usrI_DFQInspectionPlan
 
     Private Sub butDFQName_Click(sender As Object, e As EventArgs) Handles butDFQName.Click
         ' Seleziona percorso
-        FolderBrowserDialog1.SelectedPath = AppSettings.GetSetting("DFQPath")
+        FolderBrowserDialog1.SelectedPath = txtDFQPath.Text
         ' Cancel leaves the current path in the text box.
         If FolderBrowserDialog1.ShowDialog = DialogResult.Cancel Then Exit Sub
         txtDFQPath.Text = FolderBrowserDialog1.SelectedPath
