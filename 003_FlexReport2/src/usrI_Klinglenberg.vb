@@ -1,6 +1,7 @@
 Imports System.Text
 
 Public Class usrI_Klinglenberg
+    Private mRefReadFailed As Boolean = False
     Private Sub usrI_Klinglenberg_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Dim LegendString, LegendQDASString As String
         Dim C As Integer = 0
@@ -34,12 +35,14 @@ Public Class usrI_Klinglenberg
 
         ' shows the content of the reference file
         ' using a specific character encoding: ISO-8859-1
+        mRefReadFailed = False
         If My.Computer.FileSystem.FileExists("C:\Hexagon\Flexreport2\Klingelnberg_ref.txt") Then
             Try
                 Dim strREF As String = My.Computer.FileSystem.ReadAllText("C:\Hexagon\Flexreport2\Klingelnberg_ref.txt", System.Text.Encoding.GetEncoding("iso-8859-1"))
                 TextBox1.Text = strREF
             Catch ex As Exception
-
+                mRefReadFailed = True
+                MessageBox.Show(ex.Message)
             End Try
         End If
 
@@ -73,8 +76,14 @@ Public Class usrI_Klinglenberg
 
         ' overwrite the flexreport2/klingelnberg_ref.txt file with the text box content
         ' using a specific character encoding: ISO-8859-1
-        My.Computer.FileSystem.WriteAllText("C:\Hexagon\Flexreport2\Klingelnberg_ref.txt", TextBox1.Text, False, _
-            System.Text.Encoding.GetEncoding("iso-8859-1"))
+        If Not mRefReadFailed Then
+            Try
+                My.Computer.FileSystem.WriteAllText("C:\Hexagon\Flexreport2\Klingelnberg_ref.txt", TextBox1.Text, False, _
+                    System.Text.Encoding.GetEncoding("iso-8859-1"))
+            Catch ex As Exception
+                MessageBox.Show(ex.Message)
+            End Try
+        End If
 
     End Sub
 
