@@ -26,7 +26,12 @@ Public Class usrI_QDS
                 bFound = False
 
             Else
-                My.Settings.Reset()
+                ' Lists of unequal length are replaced by the defaults.
+                Dim Defaults As New SettingsManager.clsSettingsManager
+                ResetSettings(Defaults)
+                TFDesc = Defaults.GetSetting("QDSTFDescriptors")
+                TFNames = Defaults.GetSetting("QDSTFNames")
+                TFKFields = Defaults.GetSetting("QDSTFKFields")
 
             End If
 
