@@ -6,7 +6,7 @@ Public Class frmE_FLR
         OK_Button.Text = myLang.GetV("FLRE03")
         Cancel_Button.Text = myLang.GetV("G35")
         comboDst.Text = AppSettings.GetSetting("FLRELastFile")
-        If ImportMode <> 0 Then butPCDMIS.Visible = False
+        If ImportMode <> ImportModes.PCDFile Then butPCDMIS.Visible = False
     End Sub
 
     Private Sub Cancel_Button_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Cancel_Button.Click

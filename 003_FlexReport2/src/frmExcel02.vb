@@ -19,7 +19,7 @@ Public Class frmExcel02
         comboDst.Text = AppSettings.GetSetting("Excel02LastDst")
         chkOpenFile.Checked = AppSettings.GetSetting("Excel02OpenFile")
         ' A nonzero ImportMode hides the command button.
-        If ImportMode <> 0 Then
+        If ImportMode <> ImportModes.PCDFile Then
             butPCDMIS.Visible = False
         End If
     End Sub

@@ -33,7 +33,7 @@ Public Class frmQDAS
         Cancel_Button.Text = myLang.GetV("G35")
 
         'Fai vedere tasto PCDMIS solo se siamo in guided mode (altrimenti non sappiamo quale programma)
-        If ImportMode <> 0 Then butPCDMIS.Visible = False
+        If ImportMode <> ImportModes.PCDFile Then butPCDMIS.Visible = False
     End Sub
 
     Private Sub chkOverride_CheckedChanged(sender As Object, e As EventArgs) Handles chkOverride.CheckedChanged

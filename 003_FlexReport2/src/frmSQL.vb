@@ -43,7 +43,7 @@ Public Class frmSQL
         Cancel_Button.Text = myLang.GetV("G35")
         ' Load reads ImportMode, so it must be set before the form is shown; any nonzero value
         ' hides the button.
-        If ImportMode <> 0 Then butPCDMIS.Visible = False
+        If ImportMode <> ImportModes.PCDFile Then butPCDMIS.Visible = False
     End Sub
 
 
