@@ -105,7 +105,7 @@ Public Class frmMain
     Private Sub LoadFLRFile()
 
         ' The timer is stopped so a tick cannot start a second reload while this one runs. It is
-        ' restarted only at the end.
+        ' restarted when the load ends.
         Timer1.Stop()
 
         myDims.Inspections.Clear()
@@ -113,6 +113,14 @@ Public Class frmMain
 
         If myDims.Inspections.Count = 0 Then
             MsgBox("No measurements loaded!", MsgBoxStyle.Exclamation)
+            ' The lists of a former file go, as their dimensions are no longer loaded.
+            lstDims.Items.Clear()
+            lstDims2.Items.Clear()
+            ' A chosen file stays watched, so measurements written to it later are loaded.
+            If My.Settings.currentFLR <> "" Then
+                LastModified = System.IO.File.GetLastWriteTime(My.Settings.currentFLR)
+                Timer1.Start()
+            End If
             Exit Sub
         End If
 
@@ -675,6 +683,8 @@ Public Class frmMain
 
 
     Private Sub lstDims_SelectedIndexChanged(sender As Object, e As EventArgs) Handles lstDims.SelectedIndexChanged
+        ' Clearing the list on a reload leaves no item selected.
+        If lstDims.SelectedItem Is Nothing Then Exit Sub
 
         My.Settings.currentFeature = lstDims.SelectedItem.ToString()
 
@@ -685,6 +695,7 @@ Public Class frmMain
     End Sub
 
     Private Sub lstDims2_SelectedIndexChanged(sender As Object, e As EventArgs) Handles lstDims2.SelectedIndexChanged
+        If lstDims2.SelectedItem Is Nothing Then Exit Sub
         My.Settings.currentFeature2 = lstDims2.SelectedItem.ToString()
 
         RefreshData2()
@@ -704,7 +715,7 @@ Public Class frmMain
 
         For Each r As DataRow In DataSet2.Tables(0).Rows
             If r(0).ToString.Trim = inpStr.Trim Then
-                Return r(1)
+                Return r(1).ToString
             End If
         Next
         Return inpStr

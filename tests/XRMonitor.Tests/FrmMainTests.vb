@@ -47,6 +47,8 @@ Public Class FrmMainTests
     <Fact>
     Public Sub LoadOfAnExportedFLR_FillsListsLimitsAndShareInTolerance()
         NewFLR()
+        ' Names.xml gives LEN2-X a description; the row of DIA1-D has none.
+        File.WriteAllText("Names.xml", "<NewDataSet><Dic><DimensionID>LEN2-X</DimensionID><Description>Length</Description></Dic><Dic><DimensionID>DIA1-D</DimensionID></Dic></NewDataSet>")
         Using closer As Timer = MessageBoxCloser(), frm As New frmMain
             frm.Show()
             Application.DoEvents()
@@ -71,24 +73,44 @@ Public Class FrmMainTests
             End Using
             Assert.Equal(1, PrivateInt(frm, "OOTCounterU") + PrivateInt(frm, "OOTCounterL"))
             Assert.Equal(0, PrivateInt(frm, "OOTCounter2U") + PrivateInt(frm, "OOTCounter2L"))
+
+            frm.lstDims.SelectedIndex = 1
+            Assert.Equal("Andamento Length", frm.labName1.Text)
+            frm.lstDims.SelectedIndex = 0
+            Assert.Equal("Andamento ", frm.labName1.Text)
             frm.Close()
         End Using
     End Sub
 
     ''' <summary>
-    ''' An FLR without a measurement block gives the code's message, and the window stays up with
-    ''' empty lists.
+    ''' An FLR emptied of its measurement block gives the code's message, and the window stays up
+    ''' with empty lists; measurements written to the file later are loaded.
     ''' </summary>
     <Fact>
     Public Sub LoadOfAnFLRWithoutMeasurements_ShowsTheMessageAndKeepsTheWindow()
         Dim flr As String = NewFLR()
-        File.WriteAllText(flr, "")
         Using closer As Timer = MessageBoxCloser(), frm As New frmMain
             frm.Show()
             Application.DoEvents()
 
+            File.WriteAllText(flr, "")
+            File.SetLastWriteTime(flr, Now.AddSeconds(5))
+            Dim until As Date = Now.AddSeconds(6)
+            While frm.lstDims.Items.Count > 0 And Now < until
+                Application.DoEvents()
+                Threading.Thread.Sleep(50)
+            End While
             Assert.True(frm.Visible)
             Assert.Equal(0, frm.lstDims.Items.Count)
+
+            Export(flr, Inspection(10.07, 50.0))
+            File.SetLastWriteTime(flr, Now.AddSeconds(10))
+            until = Now.AddSeconds(6)
+            While frm.lstDims.Items.Count = 0 And Now < until
+                Application.DoEvents()
+                Threading.Thread.Sleep(50)
+            End While
+            Assert.Equal(2, frm.lstDims.Items.Count)
             frm.Close()
         End Using
     End Sub
