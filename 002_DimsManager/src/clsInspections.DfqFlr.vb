@@ -199,7 +199,7 @@ Partial Public Class clsInspections
                 End If
 
                 If Dim1.TPNodeRef > 0 Then
-                    wr.WriteLine("K2031/" & i & " " & Dim1.TPNode)
+                    wr.WriteLine("K2031/" & i & " " & Dim1.TPNodeRef)
                 End If
 
                 ' K2900 is written only when the text changes. An empty Text1 does not reset
@@ -409,8 +409,10 @@ Partial Public Class clsInspections
                     Next
                 End If
 
-                ' Numbers are written with default formatting, which follows the current culture.
-                Print(fileNumber, "          ," & dim1.Name & ",0," & dim1.Axis & "," & dim1.Nom & "," & dim1.UT & "," & dim1.LT & "," & dim1.Meas & "," & dim1.TPNode & "," & dim1.TPNodeRef & vbCrLf)
+                ' Numbers are written with a decimal point whatever the culture, as the commas
+                ' separate the fields.
+                Dim inv As CultureInfo = CultureInfo.InvariantCulture
+                Print(fileNumber, "          ," & dim1.Name & ",0," & dim1.Axis & "," & dim1.Nom.ToString(inv) & "," & dim1.UT.ToString(inv) & "," & dim1.LT.ToString(inv) & "," & dim1.Meas.ToString(inv) & "," & dim1.TPNode & "," & dim1.TPNodeRef & vbCrLf)
             Next
             Print(fileNumber, "$END$" & vbCrLf)
 1857:

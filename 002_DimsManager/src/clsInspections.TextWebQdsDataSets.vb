@@ -363,8 +363,9 @@ Partial Public Class clsInspections
                     If PatternMode = 0 Then
                         ' Right alignment takes its extra width from the characters before the
                         ' tag. With "$NOM$" and "12.345" the character just before the tag is
-                        ' dropped, and the value ends where the tag ended.
-                        Part1 = OutStr.Substring(0, (PointerPosEnd - WorkLen))
+                        ' dropped, and the value ends where the tag ended. A value wider than the
+                        ' tag and all before it keeps nothing before it, as at the line start.
+                        Part1 = OutStr.Substring(0, Math.Max(0, PointerPosEnd - WorkLen))
                     Else
                         Part1 = OutStr.Substring(0, (PointerPosEnd - WorkLenD))
                     End If
@@ -418,9 +419,11 @@ Partial Public Class clsInspections
 
 
             ' Fixed columns: the axis padded to 15 inside quotes, then nominal, upper tolerance,
-            ' lower tolerance and measured value, each with 4 decimals padded to 12. Padding never
-            ' cuts longer values, so an axis over 15 characters shifts the row.
-            command1 = "'" & [dim].Axis.PadRight(15) & "'," & Format([dim].Nom, "0.0000").PadLeft(12) & "," & Format([dim].UT, "0.0000").PadLeft(12) & "," & Format([dim].LT, "0.0000").PadLeft(12) & "," & Format([dim].Meas, "0.0000").PadLeft(12) & ",'                        ','                   ','S VN             ','                    ','                   ','                   '"
+            ' lower tolerance and measured value, each with 4 decimals and a decimal point
+            ' whatever the culture, padded to 12. Padding never cuts longer values, so an axis over
+            ' 15 characters shifts the row.
+            Dim inv As Globalization.CultureInfo = Globalization.CultureInfo.InvariantCulture
+            command1 = "'" & [dim].Axis.PadRight(15) & "'," & [dim].Nom.ToString("0.0000", inv).PadLeft(12) & "," & [dim].UT.ToString("0.0000", inv).PadLeft(12) & "," & [dim].LT.ToString("0.0000", inv).PadLeft(12) & "," & [dim].Meas.ToString("0.0000", inv).PadLeft(12) & ",'                        ','                   ','S VN             ','                    ','                   ','                   '"
 
             Print(FL, command1 & vbCrLf)
 

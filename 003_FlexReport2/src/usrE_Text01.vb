@@ -81,9 +81,8 @@ Public Class usrE_Text01
       ' value throws and is reported by the Catch below.
       comboPatterMode.SelectedIndex = DataSet1.Tables(1).Rows(1)(1)
       comboZeroTols.SelectedIndex = DataSet1.Tables(1).Rows(2)(1)
-      ' Whether the footer is read depends on the settings table having more than three rows, not
-      ' on the masks table having a fifth row.
-      If DataSet1.Tables(1).Rows.Count > 3 Then
+      ' The footer is read when the masks table has a fifth row.
+      If DataSet1.Tables(0).Rows.Count > 4 Then
         txtFooter.Text = DataSet1.Tables(0).Rows(4)(0)
       End If
       comboZeroOut.SelectedIndex = 0

@@ -135,6 +135,16 @@ Public Class CalcMergeExcel01Tests
         Assert.Equal({"CIR1-D", "PLN1-F"}, b.Dimensions.Select(Function(d) d.FeatureName).ToArray)
         Assert.Equal(0.04, b.Dimensions(1).Meas)
         Assert.Equal(0.1, b.Dimensions(1).UT)
+
+        ' A culture with a decimal comma does not reach the comma-separated rows.
+        Dim culture As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("it-IT")
+        Try
+            Assert.True(src.ExportFLR(0, folder, "it.flr"))
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = culture
+        End Try
+        Assert.Contains("          ,CIR1,0,D,10,0.05,-0.05,10.02,0,0", File.ReadAllLines(Path.Combine(folder, "it.flr")))
     End Sub
 
     <Fact>

@@ -1,13 +1,15 @@
 Public Class ConverterTests
     <Fact>
     Public Sub DfqModuleWritesTheExchangeFileToDfq()
-        Dim outDir As String = Prepare(Exchange)
+        ' POS1 lies in node 2 and refers to node 1.
+        Dim outDir As String = Prepare(Exchange.Replace("2;0;0;;1;0;0", "2;0;0;;1;2;1"))
         RunMain({"/DFQ", "/PATH=" & outDir, "/FILE=shaft.dfq"})
         Assert.Empty(Messages)
         Dim dfq As String = Directory.GetFiles(outDir, "shaft*.dfq").Single
         Dim text As String = File.ReadAllText(dfq)
         Assert.Contains("SHAFT-01", text)
         Assert.Contains("10.012", text)
+        Assert.Contains("K2031/2 1", File.ReadAllLines(dfq))
     End Sub
 
     <Fact>

@@ -130,7 +130,7 @@ Public Class ExportModesTests
 
     <Fact>
     Public Sub TextRulesSavedAndPreviewedInTheSettingsAreReadByTheExport()
-        Dim dst As String = "", preview As String = ""
+        Dim dst As String = "", preview As String = "", oldPreview As String = ""
         Run(Sub(m)
                 Calculate()
                 m.lstModulesExport.SelectedIndex = ExportModes.TXT01
@@ -148,6 +148,20 @@ Public Class ExportModesTests
                     u.TabControl1.SelectedTab = u.butGenerate.Parent
                     u.butGenerate.PerformClick()
                     preview = u.txtPreview.Text
+                    ' A rule file of an older kind: only the masks, four of them. The right-aligned
+                    ' lower tolerance is wider than the tag and the one space before it.
+                    Dim old As New DataSet
+                    old.Tables.Add().Columns.Add("Masks")
+                    For Each mask As String In {"PART", "$NAME$", " $LT$", "C $COMMENT$"}
+                        old.Tables(0).Rows.Add(mask)
+                    Next
+                    old.WriteXml(Path.Combine(Path.GetDirectoryName(GetType(frmMain).Assembly.Location), "OLD.Text01.xml"))
+                    u.comboRules.Text = "OLD"
+                    Using MessageBoxCloser()
+                        u.butOpen.PerformClick()
+                        u.butGenerate.PerformClick()
+                    End Using
+                    oldPreview = u.txtPreview.Text
                     f.Close()
                 Else
                     Dim d As frmText01 = f
@@ -159,6 +173,7 @@ Public Class ExportModesTests
             End Sub)
         Assert.Empty(Messages)
         Assert.Contains("DIAM1 10.012", preview)
+        Assert.Equal({"PART", "DIAM1 ", "-0.050"}, oldPreview.Split({vbCrLf}, StringSplitOptions.None).Take(3))
         Dim lines As String() = File.ReadAllLines(dst)
         Assert.Equal("PART SHAFT-01", lines(0))
         Assert.Contains("DIAM1 10.012", lines)
@@ -172,10 +187,18 @@ Public Class ExportModesTests
         Run(Sub(m)
                 dst = Path.Combine(OutDir, "report.txt")
                 modMain.AppSettings.SaveSetting("IOFMQDSExportName", dst)
-                Export(m, ExportModes.IOFM_QDS)
+                ' A culture with a decimal comma does not reach the comma-separated rows.
+                Dim culture As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
+                Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("it-IT")
+                Try
+                    Export(m, ExportModes.IOFM_QDS)
+                Finally
+                    Threading.Thread.CurrentThread.CurrentCulture = culture
+                End Try
             End Sub, Nothing)
         Assert.Empty(Messages)
         Assert.Contains("NAM =POS1", File.ReadAllText(dst))
+        Assert.Contains("'D              ',     10.0000,      0.0500,     -0.0500,     10.0120,", File.ReadAllText(dst))
     End Sub
 
     <Fact>
