@@ -8,9 +8,6 @@ Public Class frmI_PCDBatch
         butSel.Text = myLang.GetV("PCBAT2")
         Button2.Text = myLang.GetV("PCBAT3")
         IsImporting = False
-        ' LoadDims runs on the worker thread and sets Button2 directly; this turns off the check
-        ' that would otherwise throw on such access.
-        Control.CheckForIllegalCrossThreadCalls = False
     End Sub
     Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click
         myDims.Inspections.Clear()
@@ -28,13 +25,16 @@ Public Class frmI_PCDBatch
         ' Must be cleared before Close so FormClosing does not ask for confirmation.
         IsImporting = False
         Me.Cursor = Cursors.Default
-        Me.DialogResult = DialogResult.OK
+        ' A run that failed is shown, and the dialog does not report success.
+        If e.Error IsNot Nothing Then MsgBox(e.Error.Message, MsgBoxStyle.Critical)
+        Me.DialogResult = If(e.Error Is Nothing, DialogResult.OK, DialogResult.Abort)
         Me.Close()
     End Sub
     Private Sub LoadDims()
 
-        ' A second click would call RunWorkerAsync on the busy worker, which throws.
-        Button2.Enabled = False
+        ' A second click would call RunWorkerAsync on the busy worker, which throws. This runs on
+        ' the worker thread, so the dialog's button is changed on the dialog's own thread.
+        Me.Invoke(Sub() Button2.Enabled = False)
         ' The window that opened this dialog: on this worker thread the name frmMain would stand
         ' for another (default) instance, not the one on screen.
         Dim mfrmMain As frmMain = Me.Owner
@@ -48,8 +48,10 @@ Public Class frmI_PCDBatch
             ' i counts the rows already done, so with 4 rows the third row shows 50 % here and 75
             ' % after the increment. An empty table never enters the loop, so there is no division
             ' by zero.
-            Me.Button2.Text = "Progress : " & CInt(100 * i / DataSet1.Tables(0).Rows.Count) & " %"
-            Me.Button2.Refresh()
+            Me.Invoke(Sub()
+                          Me.Button2.Text = "Progress : " & CInt(100 * i / DataSet1.Tables(0).Rows.Count) & " %"
+                          Me.Button2.Refresh()
+                      End Sub)
             i = i + 1
             ' Inspection names are 1-based because i is incremented first.
             myDims.LoadInspectionFromPCD(CStr(i), CBool(AppSettings.GetSetting("PCDMakeInvisibleOnImport")), CInt(AppSettings.GetSetting("PCDDatumTypePattern")), "C:\Example\flexreport2\flexreport2.txt", CInt(AppSettings.GetSetting("PCDSplitTPAndSize")))
@@ -69,7 +71,7 @@ Public Class frmI_PCDBatch
                                 mfrmMain.UpdateStatusBar(0)
                                 myDims.ToDataSet(0, mfrmMain.DataSetView, CInt(AppSettings.GetSetting("ViewDecimals")), CInt(AppSettings.GetSetting("AnglesVisualization")))
                             End Sub)
-            Me.Button2.Text = "Progress : " & CInt(100 * i / DataSet1.Tables(0).Rows.Count) & " %"
+            Me.Invoke(Sub() Me.Button2.Text = "Progress : " & CInt(100 * i / DataSet1.Tables(0).Rows.Count) & " %")
         Next Row
 
     End Sub

@@ -142,7 +142,9 @@ Public Class HostJobsTests
     End Sub
 
     ''' <summary>The batch import of two part programs: the main window lists both, and the
-    ''' second one shows its own deviation and out-of-tolerance value.</summary>
+    ''' second one shows its own deviation and out-of-tolerance value. A third one that is missing
+    ''' ends the run with its error. The dialog's button is changed on its own thread, which the
+    ''' cross-thread check, turned on, shows.</summary>
     <Fact>
     Public Sub BatchImportCalculatesEachPartProgram()
         Dim outDir As String = Prepare(Exchange)
@@ -151,27 +153,33 @@ Public Class HostJobsTests
             File.WriteAllLines(Path.Combine(outDir, p(0) & ".PRG"), {"PartName;" & p(0), "Command;1202;DIA1;True;True", "Dimension;D;0;20;" & p(1) & ";0.05;0.05;0;0;0"})
         Next
         Dim rows As New List(Of String), clicked As Boolean
-        RunMain({},
-            Sub(m)
-                Using MessageBoxCloser(Sub(f)
-                                           Dim b As frmI_PCDBatch = TryCast(f, frmI_PCDBatch)
-                                           If b Is Nothing OrElse Not b.Visible OrElse clicked Then Exit Sub
-                                           clicked = True
-                                           b.DataSet1.Tables(0).Rows.Add("A.PRG", outDir)
-                                           b.DataSet1.Tables(0).Rows.Add("B.PRG", outDir)
-                                           b.Button2.PerformClick()
-                                       End Sub)
-                    m.lstModulesImport.SelectedIndex = ImportModes.PCDBatch
-                    m.ButImportRun.PerformClick()
-                End Using
-                rows.Add(String.Join(" ", m.stLab2.Text.Split(" "c).Take(3)))
-                m.TreeView1.SelectedNode = m.TreeView1.Nodes(0).Nodes(1)
-                For Each r As DataGridViewRow In m.DataGridView2.Rows
-                    rows.Add(r.Cells("Nome").Value & " " & r.Cells("Misurato").Value & " " & r.Cells("Deviazione").Value & " " & r.Cells("OOT").Value)
-                Next
-                rows.Add(m.TreeView1.Nodes(0).Nodes.Count & " programs")
-            End Sub)
-        Assert.Empty(Messages)
+        Try
+            RunMain({},
+                Sub(m)
+                    Using MessageBoxCloser(Sub(f)
+                                               Dim b As frmI_PCDBatch = TryCast(f, frmI_PCDBatch)
+                                               If b Is Nothing OrElse Not b.Visible OrElse clicked Then Exit Sub
+                                               clicked = True
+                                               b.DataSet1.Tables(0).Rows.Add("A.PRG", outDir)
+                                               b.DataSet1.Tables(0).Rows.Add("B.PRG", outDir)
+                                               b.DataSet1.Tables(0).Rows.Add("C.PRG", outDir)
+                                               Control.CheckForIllegalCrossThreadCalls = True
+                                               b.Button2.PerformClick()
+                                           End Sub)
+                        m.lstModulesImport.SelectedIndex = ImportModes.PCDBatch
+                        m.ButImportRun.PerformClick()
+                    End Using
+                    rows.Add(String.Join(" ", m.stLab2.Text.Split(" "c).Take(3)))
+                    m.TreeView1.SelectedNode = m.TreeView1.Nodes(0).Nodes(1)
+                    For Each r As DataGridViewRow In m.DataGridView2.Rows
+                        rows.Add(r.Cells("Nome").Value & " " & r.Cells("Misurato").Value & " " & r.Cells("Deviazione").Value & " " & r.Cells("OOT").Value)
+                    Next
+                    rows.Add(m.TreeView1.Nodes(0).Nodes.Count & " programs")
+                End Sub)
+        Finally
+            Control.CheckForIllegalCrossThreadCalls = False
+        End Try
+        Assert.Contains("C.PRG", Messages.Single)
         Assert.Equal({"Inspections : 2", "DIA1 20.200 0.200 0.150", "2 programs"}, rows)
     End Sub
 End Class
