@@ -165,7 +165,8 @@ Public Class frmMain
                             Try
                                 My.Computer.FileSystem.MoveFile(el, AppSettings.GetSetting("FolderMoveTo") & "\" & My.Computer.FileSystem.GetName(el), True)
                             Catch ex As Exception
-
+                                MoveFailed(el, ex)
+                                Exit Sub
                             End Try
                             Try
                                 ' The pattern matches the header file, and its two companion files
@@ -209,7 +210,8 @@ Public Class frmMain
                             Try
                                 My.Computer.FileSystem.MoveFile(el, AppSettings.GetSetting("FolderMoveTo") & "\" & My.Computer.FileSystem.GetName(el), True)
                             Catch ex As Exception
-
+                                MoveFailed(el, ex)
+                                Exit Sub
                             End Try
 
 
@@ -237,7 +239,8 @@ Public Class frmMain
                             Try
                                 My.Computer.FileSystem.MoveFile(el, AppSettings.GetSetting("FolderMoveTo") & "\" & My.Computer.FileSystem.GetName(el), True)
                             Catch ex As Exception
-
+                                MoveFailed(el, ex)
+                                Exit Sub
                             End Try
 
 
@@ -265,7 +268,8 @@ Public Class frmMain
                             Try
                                 My.Computer.FileSystem.MoveFile(el, AppSettings.GetSetting("FolderMoveTo") & "\" & My.Computer.FileSystem.GetName(el), True)
                             Catch ex As Exception
-
+                                MoveFailed(el, ex)
+                                Exit Sub
                             End Try
 
 
@@ -293,7 +297,8 @@ Public Class frmMain
                             Try
                                 My.Computer.FileSystem.MoveFile(el, AppSettings.GetSetting("FolderMoveTo") & "\" & My.Computer.FileSystem.GetName(el), True)
                             Catch ex As Exception
-
+                                MoveFailed(el, ex)
+                                Exit Sub
                             End Try
 
 
@@ -330,7 +335,8 @@ Public Class frmMain
                             Try
                                 My.Computer.FileSystem.MoveFile(el, AppSettings.GetSetting("FolderMoveTo") & "\" & My.Computer.FileSystem.GetName(el), True)
                             Catch ex As Exception
-
+                                MoveFailed(el, ex)
+                                Exit Sub
                             End Try
 
 
@@ -358,7 +364,8 @@ Public Class frmMain
                             Try
                                 My.Computer.FileSystem.MoveFile(el, AppSettings.GetSetting("FolderMoveTo") & "\" & My.Computer.FileSystem.GetName(el), True)
                             Catch ex As Exception
-
+                                MoveFailed(el, ex)
+                                Exit Sub
                             End Try
 
 
@@ -386,7 +393,8 @@ Public Class frmMain
                             Try
                                 My.Computer.FileSystem.MoveFile(el, AppSettings.GetSetting("FolderMoveTo") & "\" & My.Computer.FileSystem.GetName(el), True)
                             Catch ex As Exception
-
+                                MoveFailed(el, ex)
+                                Exit Sub
                             End Try
 
 
@@ -403,6 +411,17 @@ Public Class frmMain
                 End If
 
         End Select
+    End Sub
+
+    ''' <summary>
+    ''' A file left in the source folder would be handed to the converter again on every pass, so
+    ''' a failed move is shown and listening stops, as for a missing move-to folder.
+    ''' </summary>
+    Private Sub MoveFailed(file As String, ex As Exception)
+        MsgBox("Move failed: " & file & vbCrLf & ex.Message, MsgBoxStyle.Critical)
+        AppSettings.SaveSetting("IsListening", "N")
+        butStartStop.Text = "Start Listening"
+        labStatus.Text = "Status : Off-line (Move failed!)"
     End Sub
 
     ''' <summary>

@@ -33,8 +33,9 @@ Public Class MonitorTests
     End Sub
 
     ''' <summary>
-    ''' With the move-to folder missing, the tick tells so in a message box, leaves the file in
-    ''' place, stops polling and saves the off-line state.
+    ''' With the move-to folder missing, or a file that cannot be moved there (a folder of its
+    ''' name is in the way), the tick tells so in a message box, leaves the file in place, stops
+    ''' polling and saves the off-line state.
     ''' </summary>
     <Fact>
     Public Sub MissingMoveToFolderTakesMonitorOffLine()
@@ -43,22 +44,25 @@ Public Class MonitorTests
         Dim src = Path.Combine(work, "in")
         Directory.CreateDirectory(src)
         File.WriteAllText(Path.Combine(src, "a.txt"), "x")
-        SetSettings(work, src, "*.txt", Path.Combine(work, "missing"), "-c true", 1)
+        Directory.CreateDirectory(Path.Combine(work, "done", "a.txt"))
+        For Each c In {({"missing", "Move To folder not found!"}), ({"done", "Move failed!"})}
+            SetSettings(work, src, "*.txt", Path.Combine(work, c(0)), "-c true", 1)
 
-        Using closer = MessageBoxCloser()
-            Using form As New frmMain
-                form.timer1.Start()
-                Tick(form)
-                Assert.False(form.timer1.Enabled)
-                Assert.Equal("Status : Off-line (Move To folder not found!)", form.labStatus.Text)
+            Using closer = MessageBoxCloser()
+                Using form As New frmMain
+                    form.timer1.Start()
+                    Tick(form)
+                    Assert.False(form.timer1.Enabled)
+                    Assert.Equal("Status : Off-line (" & c(1) & ")", form.labStatus.Text)
+                End Using
             End Using
-        End Using
 
-        Assert.Equal(1, MessageBoxes)
-        Assert.True(File.Exists(Path.Combine(src, "a.txt")))
-        Dim saved As New clsSettingsManager
-        saved.LoadSettings(Path.Combine(work, "SettingsFileMonitor.xml"))
-        Assert.Equal("N", saved.GetSetting("IsListening"))
+            Assert.Equal(1, MessageBoxes)
+            Assert.True(File.Exists(Path.Combine(src, "a.txt")))
+            Dim saved As New clsSettingsManager
+            saved.LoadSettings(Path.Combine(work, "SettingsFileMonitor.xml"))
+            Assert.Equal("N", saved.GetSetting("IsListening"))
+        Next
     End Sub
 
     ''' <summary>
