@@ -40,6 +40,18 @@ Public Class FrmMainTests
         Return flr
     End Function
 
+    ''' <summary>
+    ''' Pumps the window's messages, so its 2 s timer can tick, until the condition holds or 6 s
+    ''' have passed.
+    ''' </summary>
+    Private Shared Sub WaitFor(condition As Func(Of Boolean))
+        Dim until As Date = Now.AddSeconds(6)
+        While Not condition() And Now < until
+            Application.DoEvents()
+            Threading.Thread.Sleep(50)
+        End While
+    End Sub
+
     Private Shared Function PrivateInt(frm As frmMain, name As String) As Integer
         Return CInt(GetType(frmMain).GetField(name, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(frm))
     End Function
@@ -95,21 +107,13 @@ Public Class FrmMainTests
 
             File.WriteAllText(flr, "")
             File.SetLastWriteTime(flr, Now.AddSeconds(5))
-            Dim until As Date = Now.AddSeconds(6)
-            While frm.lstDims.Items.Count > 0 And Now < until
-                Application.DoEvents()
-                Threading.Thread.Sleep(50)
-            End While
+            WaitFor(Function() frm.lstDims.Items.Count = 0)
             Assert.True(frm.Visible)
             Assert.Equal(0, frm.lstDims.Items.Count)
 
             Export(flr, Inspection(10.07, 50.0))
             File.SetLastWriteTime(flr, Now.AddSeconds(10))
-            until = Now.AddSeconds(6)
-            While frm.lstDims.Items.Count = 0 And Now < until
-                Application.DoEvents()
-                Threading.Thread.Sleep(50)
-            End While
+            WaitFor(Function() frm.lstDims.Items.Count > 0)
             Assert.Equal(2, frm.lstDims.Items.Count)
             frm.Close()
         End Using
@@ -125,11 +129,7 @@ Public Class FrmMainTests
             Export(flr, Inspection(10.07, 50.0))
             ' The write time is moved on so that it is later than the load even on a coarse clock.
             File.SetLastWriteTime(flr, Now.AddSeconds(5))
-            Dim until As Date = Now.AddSeconds(6)
-            While frm.graphX.Count < 5 And Now < until
-                Application.DoEvents()
-                Threading.Thread.Sleep(50)
-            End While
+            WaitFor(Function() frm.graphX.Count >= 5)
 
             Assert.Equal(New Double() {10.05, 10.02, 10.15, 9.98, 10.07}, frm.graphX.ToArray)
             Assert.EndsWith("(5 ispezioni)", frm.labInfo.Text)
